@@ -79,14 +79,14 @@ Partial Public Class mFrmH1003KT
                 With gobjCommDB
                     ' mcntFPstrMsg keeps its previous text when FncGET_MSG returns False, and
                     ' cntsubFP_Disp(5) still shows it.
-                    If .FncGET_MSG(16, 16) Then mcntFPstrMsg = .mstrMsg_1
+                    If .FncGET_MSG(16, 16) Then CntFP.mcntFPstrMsg = .mstrMsg_1
                 End With
-                cntsubFP_Disp(5)
+                CntFP.cntsubFP_Disp(5)
                 txt期間買上額T.Focus()
                 gblnERR_On = True
             Else
-                mcntFPstrMsg = ""
-                cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                CntFP.cntsubFP_Disp(5)
                 gblnERR_On = False
             End If
         End If
@@ -340,14 +340,14 @@ Partial Public Class mFrmH1003KT
             ' opposite.
             If CInt(txt結婚F.Text) > CInt(txt結婚T.Text) Then
                 With gobjCommDB
-                    If .FncGET_MSG(16, 16) Then mcntFPstrMsg = .mstrMsg_1
+                    If .FncGET_MSG(16, 16) Then CntFP.mcntFPstrMsg = .mstrMsg_1
                 End With
-                cntsubFP_Disp(5)
+                CntFP.cntsubFP_Disp(5)
                 txt結婚T.Focus()
                 gblnERR_On = True
             Else
-                mcntFPstrMsg = ""
-                cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                CntFP.cntsubFP_Disp(5)
                 gblnERR_On = False
             End If
         End If
@@ -423,14 +423,14 @@ Partial Public Class mFrmH1003KT
             ' opposite.
             If CInt(txt職業F.Text) > CInt(txt職業T.Text) Then
                 With gobjCommDB
-                    If .FncGET_MSG(16, 16) Then mcntFPstrMsg = .mstrMsg_1
+                    If .FncGET_MSG(16, 16) Then CntFP.mcntFPstrMsg = .mstrMsg_1
                 End With
-                cntsubFP_Disp(5)
+                CntFP.cntsubFP_Disp(5)
                 txt職業T.Focus()
                 gblnERR_On = True
             Else
-                mcntFPstrMsg = ""
-                cntsubFP_Disp(5)
+                CntFP.mcntFPstrMsg = ""
+                CntFP.cntsubFP_Disp(5)
                 gblnERR_On = False
             End If
         End If

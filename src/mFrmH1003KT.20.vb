@@ -196,9 +196,9 @@ Partial Public Class mFrmH1003KT
 						' The message text is replaced only when the lookup succeeds. Otherwise
 						' whatever mcntFPstrMsg already holds is shown.
 						If .FncGET_MSG(16, 16) Then
-							mcntFPstrMsg = .mstrMsg_1
+							CntFP.mcntFPstrMsg = .mstrMsg_1
 						End If
-						cntsubFP_Disp(5)
+						CntFP.cntsubFP_Disp(5)
 						
 						txt自由区分1T.Focus()
 		                gblnERR_On = True
@@ -212,8 +212,8 @@ Partial Public Class mFrmH1003KT
 
 	                ' Clearing the message and redrawing removes an earlier range error once the
 	                ' pair is in order.
-	                mcntFPstrMsg = ""
-	                cntsubFP_Disp(5)
+	                CntFP.mcntFPstrMsg = ""
+	                CntFP.cntsubFP_Disp(5)
 	                gblnERR_On = False
 
 	            End If
@@ -431,9 +431,9 @@ Partial Public Class mFrmH1003KT
 					
 					With gobjCommDB
 						If .FncGET_MSG(16, 16) Then
-							mcntFPstrMsg = .mstrMsg_1
+							CntFP.mcntFPstrMsg = .mstrMsg_1
 						End If
-						cntsubFP_Disp(5)
+						CntFP.cntsubFP_Disp(5)
 						
 						txt自由区分2T.Focus()
 		                gblnERR_On = True
@@ -444,8 +444,8 @@ Partial Public Class mFrmH1003KT
 
 	                lbl自由区分2T.Text = fncFree2_Nm_Get(lngFreeCD_2)
 
-	                mcntFPstrMsg = ""
-	                cntsubFP_Disp(5)
+	                CntFP.mcntFPstrMsg = ""
+	                CntFP.cntsubFP_Disp(5)
 	                gblnERR_On = False
 
 	            End If
@@ -655,9 +655,9 @@ Partial Public Class mFrmH1003KT
 					
 					With gobjCommDB
 						If .FncGET_MSG(16, 16) Then
-							mcntFPstrMsg = .mstrMsg_1
+							CntFP.mcntFPstrMsg = .mstrMsg_1
 						End If
-						cntsubFP_Disp(5)
+						CntFP.cntsubFP_Disp(5)
 						
 						txt自由区分3T.Focus()
 		                gblnERR_On = True
@@ -668,8 +668,8 @@ Partial Public Class mFrmH1003KT
 
 	                lbl自由区分3T.Text = fncFree3_Nm_Get(lngFreeCD_2)
 
-	                mcntFPstrMsg = ""
-	                cntsubFP_Disp(5)
+	                CntFP.mcntFPstrMsg = ""
+	                CntFP.cntsubFP_Disp(5)
 	                gblnERR_On = False
 
 	            End If
@@ -879,9 +879,9 @@ Partial Public Class mFrmH1003KT
 					
 					With gobjCommDB
 						If .FncGET_MSG(16, 16) Then
-							mcntFPstrMsg = .mstrMsg_1
+							CntFP.mcntFPstrMsg = .mstrMsg_1
 						End If
-						cntsubFP_Disp(5)
+						CntFP.cntsubFP_Disp(5)
 						
 						txt自由区分4T.Focus()
 		                gblnERR_On = True
@@ -892,8 +892,8 @@ Partial Public Class mFrmH1003KT
 
 	                lbl自由区分4T.Text = fncFree4_Nm_Get(lngFreeCD_2)
 
-	                mcntFPstrMsg = ""
-	                cntsubFP_Disp(5)
+	                CntFP.mcntFPstrMsg = ""
+	                CntFP.cntsubFP_Disp(5)
 	                gblnERR_On = False
 
 	            End If

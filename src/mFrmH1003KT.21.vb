@@ -3,7 +3,7 @@ Option Strict On
 Partial Public Class mFrmH1003KT
     Inherits System.Windows.Forms.Form
 
-    Private Sub txt自由区分4F_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txt自由区分4F_KeyDown(sender As Object, e As KeyEventArgs) Handles txt自由区分4F.KeyDown
         If (gudt項目Data(20).mintCopyFlag = 1) Then
             If (e.KeyCode = Keys.Enter) AndAlso (txt自由区分4F.Text <> vbNullString) Then
                 ' Val returns 0 for text it cannot read, so entering 0 or non-numeric text never
@@ -15,20 +15,20 @@ Partial Public Class mFrmH1003KT
         End If
     End Sub
 
-    Private Sub lbl自由区分4_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub lbl自由区分4_MouseClick(sender As Object, e As MouseEventArgs) Handles lbl自由区分4.MouseClick
         ' Clicking the label runs the tag handling only when mintToTxtFlag is not 1.
         If (gudt項目Data(20).mintToTxtFlag <> 1) Then
             Call subタグ処理()
         End If
     End Sub
 
-    Private Sub cbo自由区分4F_DropDown(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分4F_DropDown(sender As Object, e As EventArgs) Handles cbo自由区分4F.DropDown
         'クリックした時、コンボボックスの大きさを変える
         cbo自由区分4F.SetBounds(gudt項目Data(20).mintPosX + 152, gudt項目Data(20).mintPosY, 146, 20)
         cbo自由区分4F.MaxDropDownItems = 10
     End Sub
 
-    Private Sub cbo自由区分4F_DropDownClosed(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分4F_DropDownClosed(sender As Object, e As EventArgs) Handles cbo自由区分4F.DropDownClosed
         'フォーカスが外れた時、コンボボックスの大きさをもとに戻す
         cbo自由区分4F.SetBounds(gudt項目Data(20).mintPosX + 277, gudt項目Data(20).mintPosY, 20, 20)
         cbo自由区分4F.Refresh()
@@ -36,13 +36,13 @@ Partial Public Class mFrmH1003KT
         txt自由区分4T.Focus()
     End Sub
 
-    Private Sub cbo自由区分4T_DropDown(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分4T_DropDown(sender As Object, e As EventArgs) Handles cbo自由区分4T.DropDown
         'クリックした時、コンボボックスの大きさを変える
         cbo自由区分4T.SetBounds(gudt項目Data(20).mintPosX + 320, gudt項目Data(20).mintPosY, 146, 20)
         cbo自由区分4T.MaxDropDownItems = 10
     End Sub
 
-    Private Sub cbo自由区分4T_DropDownClosed(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分4T_DropDownClosed(sender As Object, e As EventArgs) Handles cbo自由区分4T.DropDownClosed
         'フォーカスが外れた時、コンボボックスの大きさをもとに戻す
         cbo自由区分4T.SetBounds(gudt項目Data(20).mintPosX + 445, gudt項目Data(20).mintPosY, 20, 20)
         cbo自由区分4T.Refresh()
@@ -52,7 +52,7 @@ Partial Public Class mFrmH1003KT
         SelectNextControl(ActiveControl, True, True, True, True)
     End Sub
 
-    Private Sub cbo自由区分4F_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分4F_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cbo自由区分4F.SelectionChangeCommitted
         ' SelectedIndex is used directly as a row number, so the combo items must be in the same
         ' order as the rows of gdtbFree4.
         Dim datrow As DataRow = gdtbFree4.Rows(cbo自由区分4F.SelectedIndex)
@@ -66,7 +66,7 @@ Partial Public Class mFrmH1003KT
         End If
     End Sub
 
-    Private Sub cbo自由区分4T_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分4T_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cbo自由区分4T.SelectionChangeCommitted
         Dim datrow As DataRow = gdtbFree4.Rows(cbo自由区分4T.SelectedIndex)
         txt自由区分4T.Text = Format(CInt(datrow.Item("CD")), "####0")
         lbl自由区分4T.Text = fncFree4_Nm_Get(CInt(datrow.Item("CD")))
@@ -89,11 +89,11 @@ Partial Public Class mFrmH1003KT
         End If
     End Function
 
-    Private Sub txt自由区分5F_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub txt自由区分5F_DoubleClick(sender As Object, e As EventArgs) Handles txt自由区分5F.DoubleClick
         Call subタグ処理()
     End Sub
 
-    Private Sub txt自由区分5F_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txt自由区分5F_LostFocus(sender As Object, e As EventArgs) Handles txt自由区分5F.LostFocus
         Dim intCd As Integer
 
         gblnERR_On = False
@@ -131,11 +131,11 @@ Partial Public Class mFrmH1003KT
 
     End Sub
 
-    Private Sub txt自由区分5T_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub txt自由区分5T_DoubleClick(sender As Object, e As EventArgs) Handles txt自由区分5T.DoubleClick
         Call subタグ処理()
     End Sub
 
-    Private Sub txt自由区分5T_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txt自由区分5T_LostFocus(sender As Object, e As EventArgs) Handles txt自由区分5T.LostFocus
         Dim intCd As Integer
 
         gblnERR_On = False
@@ -188,7 +188,7 @@ Partial Public Class mFrmH1003KT
 
     End Sub
 
-    Private Sub txt自由区分5F_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txt自由区分5F_KeyDown(sender As Object, e As KeyEventArgs) Handles txt自由区分5F.KeyDown
         If (gudt項目Data(21).mintCopyFlag = 1) Then
             If (e.KeyCode = Keys.Enter) AndAlso (txt自由区分5F.Text <> vbNullString) Then
                 If Val(txt自由区分5F.Text) <> 0 Then
@@ -199,32 +199,32 @@ Partial Public Class mFrmH1003KT
     End Sub
 
 
-    Private Sub lbl自由区分5_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub lbl自由区分5_MouseClick(sender As Object, e As MouseEventArgs) Handles lbl自由区分5.MouseClick
         If (gudt項目Data(21).mintToTxtFlag <> 1) Then
             Call subタグ処理()
         End If
     End Sub
 
-    Private Sub cbo自由区分5F_DropDown(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分5F_DropDown(sender As Object, e As EventArgs) Handles cbo自由区分5F.DropDown
         'クリックした時、コンボボックスの大きさを変える
         cbo自由区分5F.SetBounds(gudt項目Data(21).mintPosX + 152, gudt項目Data(21).mintPosY, 146, 20)
         cbo自由区分5F.MaxDropDownItems = 10
     End Sub
 
-    Private Sub cbo自由区分5F_DropDownClosed(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分5F_DropDownClosed(sender As Object, e As EventArgs) Handles cbo自由区分5F.DropDownClosed
         'フォーカスが外れた時、コンボボックスの大きさをもとに戻す
         cbo自由区分5F.SetBounds(gudt項目Data(21).mintPosX + 277, gudt項目Data(21).mintPosY, 20, 20)
         cbo自由区分5F.Refresh()
         txt自由区分5T.Focus()
     End Sub
 
-    Private Sub cbo自由区分5T_DropDown(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分5T_DropDown(sender As Object, e As EventArgs) Handles cbo自由区分5T.DropDown
         'クリックした時、コンボボックスの大きさを変える
         cbo自由区分5T.SetBounds(gudt項目Data(21).mintPosX + 320, gudt項目Data(21).mintPosY, 146, 20)
         cbo自由区分5T.MaxDropDownItems = 10
     End Sub
 
-    Private Sub cbo自由区分5T_DropDownClosed(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分5T_DropDownClosed(sender As Object, e As EventArgs) Handles cbo自由区分5T.DropDownClosed
         'フォーカスが外れた時、コンボボックスの大きさをもとに戻す
         cbo自由区分5T.SetBounds(gudt項目Data(21).mintPosX + 445, gudt項目Data(21).mintPosY, 20, 20)
         cbo自由区分5T.Refresh()
@@ -232,7 +232,7 @@ Partial Public Class mFrmH1003KT
         SelectNextControl(ActiveControl, True, True, True, True)
     End Sub
 
-    Private Sub cbo自由区分5F_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分5F_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cbo自由区分5F.SelectionChangeCommitted
         Dim datrow As DataRow = gdtbFree5.Rows(cbo自由区分5F.SelectedIndex)
         txt自由区分5F.Text = Format(CInt(datrow.Item("CD")), "####0")
         lbl自由区分5F.Text = fncFree5_Nm_Get(CInt(datrow.Item("CD")))
@@ -243,7 +243,7 @@ Partial Public Class mFrmH1003KT
         End If
     End Sub
 
-    Private Sub cbo自由区分5T_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分5T_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cbo自由区分5T.SelectionChangeCommitted
         Dim datrow As DataRow = gdtbFree5.Rows(cbo自由区分5T.SelectedIndex)
         txt自由区分5T.Text = Format(CInt(datrow.Item("CD")), "####0")
         lbl自由区分5T.Text = fncFree5_Nm_Get(CInt(datrow.Item("CD")))
@@ -263,11 +263,11 @@ Partial Public Class mFrmH1003KT
         End If
     End Function
 
-    Private Sub txt自由区分6F_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub txt自由区分6F_DoubleClick(sender As Object, e As EventArgs) Handles txt自由区分6F.DoubleClick
         Call subタグ処理()
     End Sub
 
-    Private Sub txt自由区分6F_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txt自由区分6F_LostFocus(sender As Object, e As EventArgs) Handles txt自由区分6F.LostFocus
         Dim intCd As Integer
 
         gblnERR_On = False
@@ -299,11 +299,11 @@ Partial Public Class mFrmH1003KT
 
     End Sub
 
-    Private Sub txt自由区分6T_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub txt自由区分6T_DoubleClick(sender As Object, e As EventArgs) Handles txt自由区分6T.DoubleClick
         Call subタグ処理()
     End Sub
 
-    Private Sub txt自由区分6T_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txt自由区分6T_LostFocus(sender As Object, e As EventArgs) Handles txt自由区分6T.LostFocus
         Dim intCd As Integer
 
         gblnERR_On = False
@@ -348,7 +348,7 @@ Partial Public Class mFrmH1003KT
 
     End Sub
 
-    Private Sub txt自由区分6F_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txt自由区分6F_KeyDown(sender As Object, e As KeyEventArgs) Handles txt自由区分6F.KeyDown
         If (gudt項目Data(22).mintCopyFlag = 1) Then
             If (e.KeyCode = Keys.Enter) AndAlso (txt自由区分6F.Text <> vbNullString) Then
                 If Val(txt自由区分6F.Text) <> 0 Then
@@ -359,32 +359,32 @@ Partial Public Class mFrmH1003KT
     End Sub
 
 
-    Private Sub lbl自由区分6_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub lbl自由区分6_MouseClick(sender As Object, e As MouseEventArgs) Handles lbl自由区分6.MouseClick
         If (gudt項目Data(22).mintToTxtFlag <> 1) Then
             Call subタグ処理()
         End If
     End Sub
 
-    Private Sub cbo自由区分6F_DropDown(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分6F_DropDown(sender As Object, e As EventArgs) Handles cbo自由区分6F.DropDown
         'クリックした時、コンボボックスの大きさを変える
         cbo自由区分6F.SetBounds(gudt項目Data(22).mintPosX + 152, gudt項目Data(22).mintPosY, 146, 20)
         cbo自由区分6F.MaxDropDownItems = 10
     End Sub
 
-    Private Sub cbo自由区分6F_DropDownClosed(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分6F_DropDownClosed(sender As Object, e As EventArgs) Handles cbo自由区分6F.DropDownClosed
         'フォーカスが外れた時、コンボボックスの大きさをもとに戻す
         cbo自由区分6F.SetBounds(gudt項目Data(22).mintPosX + 277, gudt項目Data(22).mintPosY, 20, 20)
         cbo自由区分6F.Refresh()
         txt自由区分6T.Focus()
     End Sub
 
-    Private Sub cbo自由区分6T_DropDown(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分6T_DropDown(sender As Object, e As EventArgs) Handles cbo自由区分6T.DropDown
         'クリックした時、コンボボックスの大きさを変える
         cbo自由区分6T.SetBounds(gudt項目Data(22).mintPosX + 320, gudt項目Data(22).mintPosY, 146, 20)
         cbo自由区分6T.MaxDropDownItems = 10
     End Sub
 
-    Private Sub cbo自由区分6T_DropDownClosed(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分6T_DropDownClosed(sender As Object, e As EventArgs) Handles cbo自由区分6T.DropDownClosed
         'フォーカスが外れた時、コンボボックスの大きさをもとに戻す
         cbo自由区分6T.SetBounds(gudt項目Data(22).mintPosX + 445, gudt項目Data(22).mintPosY, 20, 20)
         cbo自由区分6T.Refresh()
@@ -392,7 +392,7 @@ Partial Public Class mFrmH1003KT
         SelectNextControl(ActiveControl, True, True, True, True)
     End Sub
 
-    Private Sub cbo自由区分6F_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分6F_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cbo自由区分6F.SelectionChangeCommitted
         Dim datrow As DataRow = gdtbFree6.Rows(cbo自由区分6F.SelectedIndex)
         txt自由区分6F.Text = Format(CInt(datrow.Item("CD")), "####0")
         lbl自由区分6F.Text = fncFree6_Nm_Get(CInt(datrow.Item("CD")))
@@ -403,17 +403,17 @@ Partial Public Class mFrmH1003KT
         End If
     End Sub
 
-    Private Sub cbo自由区分6T_SelectionChangeCommitted(sender As Object, e As EventArgs)
+    Private Sub cbo自由区分6T_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles cbo自由区分6T.SelectionChangeCommitted
         Dim datrow As DataRow = gdtbFree6.Rows(cbo自由区分6T.SelectedIndex)
         txt自由区分6T.Text = Format(CInt(datrow.Item("CD")), "####0")
         lbl自由区分6T.Text = fncFree6_Nm_Get(CInt(datrow.Item("CD")))
     End Sub
 
-    Private Sub txt誕生月F_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub txt誕生月F_DoubleClick(sender As Object, e As EventArgs) Handles txt誕生月F.DoubleClick
         Call subタグ処理()
     End Sub
 
-    Private Sub txt誕生月F_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txt誕生月F_LostFocus(sender As Object, e As EventArgs) Handles txt誕生月F.LostFocus
         gblnERR_On = False
 
         gconCONTROL = ActiveControl
@@ -436,11 +436,11 @@ Partial Public Class mFrmH1003KT
 
     End Sub
 
-    Private Sub txt誕生月T_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub txt誕生月T_DoubleClick(sender As Object, e As EventArgs) Handles txt誕生月T.DoubleClick
         Call subタグ処理()
     End Sub
 
-    Private Sub txt誕生月T_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txt誕生月T_LostFocus(sender As Object, e As EventArgs) Handles txt誕生月T.LostFocus
         gblnERR_On = False
 
         gconCONTROL = ActiveControl
@@ -479,7 +479,7 @@ Partial Public Class mFrmH1003KT
 
     End Sub
 
-    Private Sub txt誕生月F_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txt誕生月F_KeyDown(sender As Object, e As KeyEventArgs) Handles txt誕生月F.KeyDown
         If (gudt項目Data(8).mintCopyFlag = 1) Then
             If (e.KeyCode = Keys.Enter) AndAlso (txt誕生月F.Text <> vbNullString) Then
                 If Val(txt誕生月F.Text) <> 0 Then
@@ -490,13 +490,13 @@ Partial Public Class mFrmH1003KT
     End Sub
 
 
-    Private Sub lbl誕生月_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub lbl誕生月_MouseClick(sender As Object, e As MouseEventArgs) Handles lbl誕生月.MouseClick
         If (gudt項目Data(8).mintToTxtFlag <> 1) Then
             Call subタグ処理()
         End If
     End Sub
 
-    Private Sub btn売上部門_Click(sender As Object, e As EventArgs)
+    Private Sub btn売上部門_Click(sender As Object, e As EventArgs) Handles btn売上部門.Click
         Call Sub部門自由選択()
     End Sub
 
@@ -559,11 +559,11 @@ Partial Public Class mFrmH1003KT
         End If
     End Function
 
-    Private Sub txt郵便番号F_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub txt郵便番号F_DoubleClick(sender As Object, e As EventArgs) Handles txt郵便番号F.DoubleClick
         Call subタグ処理()
     End Sub
 
-    Private Sub txt郵便番号F_LostFocus(sender As Object, e As EventArgs)
+    Private Sub txt郵便番号F_LostFocus(sender As Object, e As EventArgs) Handles txt郵便番号F.LostFocus
         Dim intZIPCD As Integer
 
         gblnERR_On = False
@@ -600,7 +600,7 @@ Partial Public Class mFrmH1003KT
         gblnChk_Cancel = txt郵便番号F.NnsErrValue
     End Sub
 
-    Private Sub txt郵便番号T_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub txt郵便番号T_DoubleClick(sender As Object, e As EventArgs) Handles txt郵便番号T.DoubleClick
         Call subタグ処理()
     End Sub
 

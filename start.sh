@@ -11,14 +11,14 @@ if ! mysqladmin ping -uroot --silent >/dev/null 2>&1; then
   service mariadb start >/dev/null || service mysql start >/dev/null
 fi
 
-if [ "$1" = "--reload" ] || ! mysql -uroot -e "SELECT 1 FROM h1003kt.KMF LIMIT 1" >/dev/null 2>&1; then
+if [[ " $* " == *" --reload "* ]] || ! mysql -uroot -e "SELECT 1 FROM h1003kt.KMF LIMIT 1" >/dev/null 2>&1; then
   mysql -uroot -e "CREATE DATABASE IF NOT EXISTS h1003kt CHARACTER SET utf8mb4;
     CREATE USER IF NOT EXISTS 'h1003kt'@'localhost' IDENTIFIED BY 'h1003kt';
     GRANT ALL ON h1003kt.* TO 'h1003kt'@'localhost';"
   mysql -uroot --default-character-set=utf8mb4 h1003kt < src/DB/H1003KT_schema.sql
   mysql -uroot --default-character-set=utf8mb4 h1003kt < stubs/sample_data.sql
 fi
-[ "$1" = "--db" ] && exit 0
+[[ " $* " == *" --db "* ]] && exit 0
 
 dotnet build src/H1003KT.vbproj -c Release -o build/bin -v q -nologo
 cd build/bin

@@ -299,7 +299,7 @@ Partial Public Class mFrmH1003KT
                             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
                         Case "txt発行店舗"
                             Me.txt発行店舗.Text = Format(.mlngOutCD, "#0")
-                            Me.lbl発行店舗.Text = .mstrOutNM.Trim
+                            Me.lbl発行店舗名.Text = .mstrOutNM.Trim
                             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
                         Case "txt売上メーカーF"
                             Me.txt売上メーカーF.Text = Format(.mlngOutCD, "#0")

@@ -276,6 +276,10 @@ Partial Public Class mFrmH1003KT
                         Call Me.SelectNextControl(txt最終来店日F, True, True, True, True)
                     Case 30
                         Call Me.SelectNextControl(txt最終来店日T, True, True, True, True)
+                    Case 45
+                        Call Me.SelectNextControl(txt売上日付F, True, True, True, True)
+                    Case 46
+                        Call Me.SelectNextControl(txt売上日付T, True, True, True, True)
                     Case 57
                         Call Me.SelectNextControl(txt有効日付F, True, True, True, True)
                     Case 58

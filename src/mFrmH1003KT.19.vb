@@ -254,6 +254,9 @@ Partial Public Class mFrmH1003KT
         txt売上回数F.Text = Format(gudt項目Data(30).mlngInitFrom, "#,##0")
         txt売上回数T.Text = Format(gudt項目Data(30).mlngInitTo, "#,##0")
 
+        txtポイントF.Text = Format(gudt項目Data(28).mlngInitFrom, "#0")
+        txtポイントT.Text = Format(gudt項目Data(28).mlngInitTo, "#0")
+
         txt売上PSF.Text = Format(gudt項目Data(35).mlngInitFrom, "0")
         txt売上PST.Text = Format(gudt項目Data(35).mlngInitTo, "0")
 

@@ -141,14 +141,24 @@ Namespace FrmMCalender
         Public ReadOnly mclMCalender1 As New MonthCalendar()
         Public mblnOutFlag As Boolean
         Public mdtmOutDate As Date
+        ''' <summary>The selected day as text (Mono's MonthCalendar may not draw the day numbers).</summary>
+        Private ReadOnly lblDate As New Label()
 
         Public Sub New()
             Me.StartPosition = FormStartPosition.Manual
             mclMCalender1.Location = New Point(8, 8)
             mclMCalender1.MaxSelectionCount = 1
+            lblDate.SetBounds(8, mclMCalender1.Bottom + 4, 200, 20)
             Me.Controls.Add(mclMCalender1)
-            Me.ClientSize = New Size(Math.Max(mclMCalender1.Width + 16, 200), mclMCalender1.Height + 56)
+            Me.Controls.Add(lblDate)
+            Me.ClientSize = New Size(Math.Max(mclMCalender1.Width + 16, 220), lblDate.Bottom + 44)
+            AddHandler mclMCalender1.DateChanged, Sub() lblDate.Text = mclMCalender1.SelectionStart.ToString("yyyy/MM/dd (ddd)")
             AddHandler mclMCalender1.DateSelected, AddressOf OK_Click
+        End Sub
+
+        Protected Overrides Sub OnShown(ByVal e As EventArgs)
+            MyBase.OnShown(e)
+            lblDate.Text = mclMCalender1.SelectionStart.ToString("yyyy/MM/dd (ddd)")
         End Sub
 
         Protected Overrides Sub OK_Click(ByVal sender As Object, ByVal e As EventArgs)

@@ -20,10 +20,10 @@ Public Class FormDriver
 
     ''' <summary>Puts the program's settings file where the form looks for it, sets the globals back
     ''' to what a new process starts with, then opens the form.</summary>
-    Public Sub New(Optional ByVal deleteDefinition As Boolean = False)
+    Public Sub New(Optional ByVal deleteDefinition As Boolean = False, Optional ByVal settingsStaff As Long = 1)
         Directory.CreateDirectory(IniFolder)
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "INI", "CommDB.xml"),
-                  Path.Combine(IniFolder, "CommDB.xml"), True)
+        Dim settings As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "INI", "CommDB.xml"))
+        File.WriteAllText(Path.Combine(IniFolder, "CommDB.xml"), settings.Replace("<Xml担当者>1<", "<Xml担当者>" & settingsStaff & "<"))
         If deleteDefinition Then File.Delete(Path.Combine(IniFolder, "H1003KT_顧客抽出.xml"))
         ResetGlobals()
         Form = New mFrmH1003KT()
@@ -31,9 +31,17 @@ Public Class FormDriver
         Pump()
     End Sub
 
+    ''' <summary>The module's globals as a new process has them (a closed form releases some).</summary>
     Public Shared Sub ResetGlobals()
         gobjCommDB = New clsCommDB.mclsCommDB
         gcnnMate = New OracleConnection
+        gobjTenpo = New clsTENPO.clsTENPO : gobjTanto = New clsTANTO.clsTANTO : gobjZipmf = New clsZIPMF.clsZIPMF
+        gobjSName = New clsSNAME.clsSNAME : gobjBumon = New clsBUMON.clsBUMON : gobjSyohn = New clsSYOHN.clsSyohin
+        gobjHINBAN = New clsHINBAN.clsHINBAN : gobjMaker = New clsMAKER.clsMAKER
+        gFrmMs_Get = New frmMASTER_GET.mfrmMASTER_GET
+        gFrm部門選択 = New Frm部門選択.mFrm部門選択
+        gFrmメーカー選択 = New Frmメーカー選択.mFrmメーカー選択
+        gFrm売上店舗選択 = New Frm売上店舗選択.mFrm売上店舗選択
         gdtbKMF = New DataTable
         gdtbTenpo = Nothing : gdtbTanto = Nothing : gdtbMaker = Nothing : gdtbBumon = Nothing
         gdtbZipMF = Nothing : gdtbChiku = Nothing : gdtbZone = Nothing
@@ -70,6 +78,43 @@ Public Class FormDriver
         End Get
     End Property
 
+    ''' <summary>Puts the focus in a box and types text into it, as a user would.</summary>
+    Public Sub Type(ByVal name As String, ByVal text As String)
+        Dim box As TextBox = Ctl(Of TextBox)(name)
+        box.Focus()
+        Pump(50)
+        box.Text = text
+    End Sub
+
+    ''' <summary>Moves the focus to another control (the Tab key of a user).</summary>
+    Public Sub FocusOn(ByVal name As String)
+        Ctl(Of Control)(name).Focus()
+        Pump(100)
+    End Sub
+
+    ''' <summary>Raises an event of a control the way Windows Forms does, through its OnXxx method.</summary>
+    Public Shared Sub Raise(ByVal target As Control, ByVal onMethod As String, ByVal args As EventArgs)
+        Dim method As Reflection.MethodInfo = target.GetType().GetMethod(onMethod, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing, New Type() {args.GetType()}, Nothing)
+        method.Invoke(target, New Object() {args})
+        Pump(100)
+    End Sub
+
+    ''' <summary>A key pressed in the named control: the control's KeyDown, then the form's (KeyPreview).</summary>
+    Public Sub KeyDownOn(ByVal name As String, ByVal key As Keys)
+        Dim box As Control = Ctl(Of Control)(name)
+        box.Focus()
+        Pump(50)
+        Raise(box, "OnKeyDown", New KeyEventArgs(key))
+        Raise(Form, "OnKeyDown", New KeyEventArgs(key))
+    End Sub
+
+    Public Sub DoubleClickOn(ByVal name As String)
+        Dim box As Control = Ctl(Of Control)(name)
+        box.Focus()
+        Pump(50)
+        Raise(box, "OnDoubleClick", EventArgs.Empty)
+    End Sub
+
     ''' <summary>Presses function key n (1-12, or 13-24 for Shift+F1-F12) on the panel.</summary>
     Public Sub PressKey(ByVal n As Integer)
         Keys.cntFkey_Down_Chk(n)
@@ -77,12 +122,12 @@ Public Class FormDriver
     End Sub
 
     ''' <summary>When the next dialog of type T opens, runs answer on it (from inside its modal loop).</summary>
-    Public Shared Sub WhenDialog(Of T As Form)(ByVal answer As Action(Of T))
+    Public Shared Sub WhenDialog(Of T As Form)(ByVal answer As Action(Of T), Optional ByVal typeName As String = Nothing)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
                 For Each f As Form In Application.OpenForms
-                    If TypeOf f Is T AndAlso f.Visible Then
+                    If TypeOf f Is T AndAlso f.Visible AndAlso f.Modal AndAlso (typeName Is Nothing OrElse f.GetType().Name = typeName) Then
                         timer.Stop()
                         timer.Dispose()
                         answer(DirectCast(f, T))
@@ -91,6 +136,24 @@ Public Class FormDriver
                 Next
             End Sub
         timer.Start()
+    End Sub
+
+    ''' <summary>When the next message box opens, hands its text to answer and closes it with OK.</summary>
+    Public Shared Sub WhenMessage(ByVal answer As Action(Of String))
+        WhenDialog(Of Form)(
+            Sub(f)
+                If f.GetType().Name <> "MessageBoxForm" Then Exit Sub
+                answer(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)))
+                f.DialogResult = DialogResult.OK
+            End Sub, "MessageBoxForm")
+    End Sub
+
+    ''' <summary>Picks the row of the given code in the master picker and confirms it.</summary>
+    Public Shared Sub Pick(ByVal picker As frmMASTER_GET.mfrmMASTER_GET, ByVal code As Long)
+        For Each item As ListViewItem In picker.lvwList.Items
+            item.Selected = (item.Text = code.ToString())
+        Next
+        ClickButton(picker, "btnOK")
     End Sub
 
     Public Shared Sub ClickButton(ByVal dialog As Form, ByVal name As String)

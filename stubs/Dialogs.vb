@@ -33,6 +33,15 @@ Public Class clsDialogBase
         AddHandler btnOK.Click, AddressOf OK_Click
     End Sub
 
+    ''' <summary>Runs each time the dialog is shown (the program shows one instance again and again).</summary>
+    Protected Overridable Sub OnOpen()
+    End Sub
+
+    Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
+        MyBase.OnVisibleChanged(e)
+        If Me.Visible Then OnOpen()
+    End Sub
+
     ''' <summary>Confirms the dialog; a derived dialog takes its results first.</summary>
     Protected Overridable Sub OK_Click(ByVal sender As Object, ByVal e As EventArgs)
         Me.DialogResult = DialogResult.OK
@@ -106,8 +115,7 @@ Namespace frmMASTER_GET
             Return Nothing
         End Function
 
-        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-            MyBase.OnLoad(e)
+        Protected Overrides Sub OnOpen()
             mblnOutFlag = False
             lblCond.Text = mstrInCond1_Name & " " & mlngInCond1_From & " - " & mlngInCond1_To
             lvwList.Items.Clear()
@@ -156,8 +164,8 @@ Namespace FrmMCalender
             AddHandler mclMCalender1.DateSelected, AddressOf OK_Click
         End Sub
 
-        Protected Overrides Sub OnShown(ByVal e As EventArgs)
-            MyBase.OnShown(e)
+        Protected Overrides Sub OnOpen()
+            mblnOutFlag = False
             lblDate.Text = mclMCalender1.SelectionStart.ToString("yyyy/MM/dd (ddd)")
         End Sub
 
@@ -185,13 +193,10 @@ Namespace FrmPassWord
             Me.Controls.Add(txtPassWord)
         End Sub
 
-        Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
-            MyBase.OnVisibleChanged(e)
-            If Me.Visible Then
-                mintPassWord = 0
-                txtPassWord.Text = ""
-                txtPassWord.Focus()
-            End If
+        Protected Overrides Sub OnOpen()
+            mintPassWord = 0
+            txtPassWord.Text = ""
+            txtPassWord.Focus()
         End Sub
 
         Protected Overrides Sub OK_Click(ByVal sender As Object, ByVal e As EventArgs)
@@ -241,8 +246,7 @@ Namespace Frm顧客抽出一覧
             Me.Controls.Add(dgvList)
         End Sub
 
-        Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-            MyBase.OnLoad(e)
+        Protected Overrides Sub OnOpen()
             blnOutFlag = False
             Me.Text = HeaderTitle
             Dim table As New DataTable
@@ -305,8 +309,7 @@ Public MustInherit Class clsCheckListBase
     ''' <summary>Writes the rows and their checks into the caller's array.</summary>
     Protected MustOverride Sub SetResult(ByVal checked() As Boolean)
 
-    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-        MyBase.OnLoad(e)
+    Protected Overrides Sub OnOpen()
         mblnOutFlag = False
         Me.Text = mstr名称
         clbList.Items.Clear()

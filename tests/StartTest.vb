@@ -5,7 +5,7 @@ Public Class StartTest
 
     <Fact>
     Public Sub Start_OpensDbFromSettings_ShowsStaffFromDb_WritesAndLaysOutDefaultDefinition()
-        Using d As New FormDriver(deleteDefinition:=True)
+        Using d As New FormDriver()
             Assert.Equal(ConnectionState.Open, gcnnMate.State)
             Assert.Equal("1", d.Header.mcntHP_NAME(8))
             Assert.Equal("山田　太郎", d.Header.mcntHP_NAME(9))

@@ -296,7 +296,7 @@ Partial Class mFrmH1003KT
         'btn売上店舗
         '
         Me.btn売上店舗.Name = "btn売上店舗"
-        Me.btn売上店舗.Size = New System.Drawing.Size(150, 23)
+        Me.btn売上店舗.Size = New System.Drawing.Size(150, 26)
         Me.btn売上店舗.Visible = False
         '
         'lbl売上PSから
@@ -1897,7 +1897,7 @@ Partial Class mFrmH1003KT
         'btn売上部門
         '
         Me.btn売上部門.Name = "btn売上部門"
-        Me.btn売上部門.Size = New System.Drawing.Size(150, 23)
+        Me.btn売上部門.Size = New System.Drawing.Size(150, 26)
         Me.btn売上部門.Visible = False
         '
         'lbl顧客から
@@ -2018,7 +2018,7 @@ Partial Class mFrmH1003KT
         'btn売上メーカー
         '
         Me.btn売上メーカー.Name = "btn売上メーカー"
-        Me.btn売上メーカー.Size = New System.Drawing.Size(150, 23)
+        Me.btn売上メーカー.Size = New System.Drawing.Size(150, 26)
         Me.btn売上メーカー.Visible = False
         '
         'lbl売上メーカーから

@@ -21,13 +21,17 @@ Public Class FormDriver
     ''' <summary>Puts the program's settings file where the form looks for it (and, unless kept, lets
     ''' the form write its default screen definition), sets the globals back to what a new process
     ''' starts with, then opens the form.</summary>
-    Public Sub New(Optional ByVal keepDefinition As Boolean = False, Optional ByVal settingsStaff As Long = 1)
+    Public Sub New(Optional ByVal keepDefinition As Boolean = False, Optional ByVal settingsStaff As Long = 1,
+                   Optional ByVal keepSettings As Boolean = False, Optional ByVal beforeShow As Action(Of mFrmH1003KT) = Nothing)
         Directory.CreateDirectory(IniFolder)
-        Dim settings As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "INI", "CommDB.xml"))
-        File.WriteAllText(Path.Combine(IniFolder, "CommDB.xml"), settings.Replace("<Xml担当者>1<", "<Xml担当者>" & settingsStaff & "<"))
+        If Not keepSettings Then
+            Dim settings As String = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "INI", "CommDB.xml"))
+            File.WriteAllText(Path.Combine(IniFolder, "CommDB.xml"), settings.Replace("<Xml担当者>1<", "<Xml担当者>" & settingsStaff & "<"))
+        End If
         If Not keepDefinition Then File.Delete(Path.Combine(IniFolder, "H1003KT_顧客抽出.xml"))
         ResetGlobals()
         Form = New mFrmH1003KT()
+        If beforeShow IsNot Nothing Then beforeShow(Form)
         Form.Show()
         Pump()
     End Sub

@@ -47,18 +47,6 @@ Public Class clsDialogBase
         Me.DialogResult = DialogResult.OK
     End Sub
 
-    Protected Shared Function Query(ByVal cnn As OracleConnection, ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-        Dim dt As New DataTable
-        Using cmd As New OracleCommand(sql, cnn)
-            For i As Integer = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
-            Using reader As OracleDataReader = cmd.ExecuteReader()
-                dt.Load(reader)
-            End Using
-        End Using
-        Return dt
-    End Function
 End Class
 
 Namespace frmMASTER_GET
@@ -122,7 +110,7 @@ Namespace frmMASTER_GET
             Dim sql As String = MasterSql()
             If sql Is Nothing Then Exit Sub
             Dim hasRange As Boolean = mlngInCond1_From <> 0 OrElse mlngInCond1_To <> 0
-            For Each row As DataRow In Query(mcnnMate, sql & " ORDER BY 1", mintInKaisya, mintInMasterSub).Rows
+            For Each row As DataRow In StubDb.Query(mcnnMate, sql & " ORDER BY 1", mintInKaisya, mintInMasterSub).Rows
                 Dim cd As Long = CLng(row("CD"))
                 If hasRange AndAlso (cd < mlngInCond1_From OrElse cd > mlngInCond1_To) Then Continue For
                 lvwList.Items.Add(New ListViewItem(New String() {cd.ToString(), CStr(row("NM"))}))
@@ -256,7 +244,7 @@ Namespace Frm顧客抽出一覧
             table.Columns.Add("TENPO", GetType(Integer))
             table.Columns.Add("TEL", GetType(String))
             For i As Integer = 0 To mintKMF_Max - 1
-                Dim rows As DataTable = Query(cnnMate, "SELECT CD, KNAME, TENPO, TEL FROM KMF WHERE KAISYA = @p0 AND CD = @p1 AND DELDATE = 0", CInt(CommDB.Xml初期設定.Xml会社), mlngKMF(i))
+                Dim rows As DataTable = StubDb.Query(cnnMate, "SELECT CD, KNAME, TENPO, TEL FROM KMF WHERE KAISYA = @p0 AND CD = @p1 AND DELDATE = 0", CInt(CommDB.Xml初期設定.Xml会社), mlngKMF(i))
                 If rows.Rows.Count = 0 Then Continue For
                 Dim r As DataRow = rows.Rows(0)
                 table.Rows.Add(True, r("CD"), r("KNAME"), r("TENPO"), r("TEL"))
@@ -315,7 +303,7 @@ Public MustInherit Class clsCheckListBase
         clbList.Items.Clear()
         mCodes.Clear()
         mNames.Clear()
-        For Each row As DataRow In Query(mcnnMate, MasterSql(), CInt(gobjcommDB.Xml初期設定.Xml会社), CodeFrom(), CodeTo()).Rows
+        For Each row As DataRow In StubDb.Query(mcnnMate, MasterSql(), CInt(gobjcommDB.Xml初期設定.Xml会社), CodeFrom(), CodeTo()).Rows
             mCodes.Add(CInt(row("CD")))
             mNames.Add(CStr(row("NM")))
             clbList.Items.Add(row("CD").ToString() & "  " & CStr(row("NM")))

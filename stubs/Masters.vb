@@ -4,15 +4,11 @@
 Imports Oracle.DataAccess.Client
 
 ''' <summary>What every master class holds: the connection, the common DB class and the company.</summary>
-Public MustInherit Class clsMasterBase
-    Public mcnnMate As OracleConnection
-    Public mobjcommDB As clsCommDB.mclsCommDB
-    Public mintKAISYA As Integer
-
-    ''' <summary>Runs a query whose values are given as @p0, @p1, ... in that order.</summary>
-    Protected Function Query(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+''' <summary>Runs a query on the stand-in connection; its values are given as @p0, @p1, ... in that order.</summary>
+Friend Module StubDb
+    Function Query(ByVal cnn As OracleConnection, ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
         Dim dt As New DataTable
-        Using cmd As New OracleCommand(sql, mcnnMate)
+        Using cmd As New OracleCommand(sql, cnn)
             For i As Integer = 0 To values.Length - 1
                 cmd.Parameters.AddWithValue("@p" & i, values(i))
             Next
@@ -21,6 +17,16 @@ Public MustInherit Class clsMasterBase
             End Using
         End Using
         Return dt
+    End Function
+End Module
+
+Public MustInherit Class clsMasterBase
+    Public mcnnMate As OracleConnection
+    Public mobjcommDB As clsCommDB.mclsCommDB
+    Public mintKAISYA As Integer
+
+    Protected Function Query(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
+        Return StubDb.Query(mcnnMate, sql, values)
     End Function
 
     ''' <summary>Adds each CD / NM row of the query to a table whose columns the caller made.</summary>

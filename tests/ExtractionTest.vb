@@ -2,15 +2,11 @@ Imports System.IO
 
 Public Class ExtractionTest
 
-    Private Shared Function Extracted() As Long()
-        Return gdtbKMF.Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("CD"))).OrderBy(Function(c) c).ToArray()
-    End Function
-
     <Fact>
     Public Sub F11_CustomersOnly_LatestCardOfTheCompany_ByCustomerCriteria()
         Using d As New FormDriver()
             d.PressKey(11)
-            Assert.Equal({1001L, 1002L, 1003L, 1004L, 1005L, 1007L, 1008L}, Extracted())
+            Assert.Equal({1001L, 1002L, 1003L, 1004L, 1005L, 1007L, 1008L}, FormDriver.Extracted())
             Assert.Equal("7", d.Ctl(Of Label)("lbl抽出顧客").Text)
             Assert.Equal("抽出終了しました。", d.Keys.mcntFPstrMsg)
             Assert.True(d.Keys.mcntFPintF_FUNC(12))
@@ -23,7 +19,7 @@ Public Class ExtractionTest
             d.Type("txt性別T", "2")
             d.FocusOn("txt顧客F")
             d.PressKey(11)
-            Assert.Equal({1002L, 1008L}, Extracted())
+            Assert.Equal({1002L, 1008L}, FormDriver.Extracted())
         End Using
     End Sub
 
@@ -36,7 +32,7 @@ Public Class ExtractionTest
             d.Type("txt売上部門T", "30")
             d.FocusOn("txt売上日付F")
             d.PressKey(11)
-            Assert.Equal({1001L, 1005L, 1007L}, Extracted())
+            Assert.Equal({1001L, 1005L, 1007L}, FormDriver.Extracted())
 
             d.PressKey(3)
             d.Ctl(Of RadioButton)("rbn売上のみ").Checked = True
@@ -45,7 +41,7 @@ Public Class ExtractionTest
             d.Type("txt売上回数F", "2")
             d.FocusOn("txt売上日付F")
             d.PressKey(11)
-            Assert.Equal({1005L}, Extracted())
+            Assert.Equal({1005L}, FormDriver.Extracted())
         End Using
     End Sub
 
@@ -63,7 +59,7 @@ Public Class ExtractionTest
             d.Type("txt売上ゾーンT", "1")
             d.FocusOn("txt売上日付F")
             d.PressKey(11)
-            Assert.Equal({1001L}, Extracted())          ' 性別 1: 1001 1003 1007; ゾーン 1: 1001 1002 1005
+            Assert.Equal({1001L}, FormDriver.Extracted())          ' 性別 1: 1001 1003 1007; ゾーン 1: 1001 1002 1005
         End Using
     End Sub
 
@@ -74,7 +70,7 @@ Public Class ExtractionTest
             d.Type("txt性別T", "2")
             d.FocusOn("txt顧客F")
             d.PressKey(11)
-            Assert.Equal({1002L, 1004L, 1008L}, Extracted())
+            Assert.Equal({1002L, 1004L, 1008L}, FormDriver.Extracted())
 
             d.Type("txt性別F", "1")
             d.Type("txt性別T", "2")
@@ -82,20 +78,20 @@ Public Class ExtractionTest
             d.Type("txt地区T", "2")
             d.FocusOn("txt顧客F")
             d.PressKey(11)
-            Assert.Equal({1002L, 1004L, 1008L}, Extracted())
+            Assert.Equal({1002L, 1004L, 1008L}, FormDriver.Extracted())
             d.Type("txt地区F", "3")
             d.Type("txt地区T", "3")
             d.FocusOn("txt顧客F")
             d.PressKey(11)
-            Assert.Equal({1002L, 1003L, 1004L, 1007L, 1008L}, Extracted())
+            Assert.Equal({1002L, 1003L, 1004L, 1007L, 1008L}, FormDriver.Extracted())
             Assert.Equal(2, gdtbKMF.Select("NEW = 1").Length)
 
             d.PressKey(6)
-            Assert.Equal({1002L, 1004L, 1008L}, Extracted())
+            Assert.Equal({1002L, 1004L, 1008L}, FormDriver.Extracted())
             Assert.Equal("3", d.Ctl(Of Label)("lbl抽出顧客").Text)
 
             d.PressKey(3)
-            Assert.Empty(Extracted())
+            Assert.Empty(FormDriver.Extracted())
             Assert.Equal("0", d.Ctl(Of Label)("lbl抽出顧客").Text)
             Assert.Equal("0", d.Ctl(Of TextBox)("txt性別F").Text)
         End Using
@@ -121,12 +117,12 @@ Public Class ExtractionTest
                 End Sub)
             d.PressKey(12)
             Assert.Equal({"1002 ｲﾉｳｴ ｼﾞﾛｳ", "1004 ｴﾄｳ ｹﾝ", "1008 ｸﾄﾞｳ ﾏｺﾄ", "カナ氏名"}, listed.ToArray())
-            Assert.Equal({1002L, 1008L}, Extracted())
+            Assert.Equal({1002L, 1008L}, FormDriver.Extracted())
             Assert.Equal("2", d.Ctl(Of Label)("lbl抽出顧客").Text)
 
             FormDriver.WhenDialog(Of Frm顧客抽出一覧.mFrm顧客抽出一覧)(Sub(list) FormDriver.ClickButton(list, "btnCancel"))
             d.PressKey(12)
-            Assert.Equal({1002L, 1008L}, Extracted())
+            Assert.Equal({1002L, 1008L}, FormDriver.Extracted())
         End Using
     End Sub
 

@@ -67,6 +67,11 @@ Public Class FormDriver
         Loop While Now < until
     End Sub
 
+    ''' <summary>The customer codes of the extracted set, in order.</summary>
+    Public Shared Function Extracted() As Long()
+        Return gdtbKMF.Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("CD"))).OrderBy(Function(c) c).ToArray()
+    End Function
+
     Public Function Ctl(Of T As Control)(ByVal name As String) As T
         Return DirectCast(Form.Controls.Find(name, True)(0), T)
     End Function

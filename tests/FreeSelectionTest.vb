@@ -25,10 +25,6 @@ Public Class FreeSelectionTest
         FormDriver.ClickButton(list, "btnOK")
     End Sub
 
-    Private Shared Function Extracted() As Long()
-        Return gdtbKMF.Rows.Cast(Of DataRow)().Select(Function(r) CLng(r("CD"))).OrderBy(Function(c) c).ToArray()
-    End Function
-
     <Fact>
     Public Sub StoreButton_ChosenStoresShownAndUsedByF11()
         Using d As FormDriver = OpenWithFreeSelection("025", "0010")
@@ -39,7 +35,7 @@ Public Class FreeSelectionTest
             FormDriver.Pump()
             Assert.Equal("郊外店,", d.Ctl(Of Label)("lbl売上店舗F").Text)
             d.PressKey(11)
-            Assert.Equal({1003L, 1007L}, Extracted())
+            Assert.Equal({1003L, 1007L}, FormDriver.Extracted())
         End Using
     End Sub
 
@@ -51,7 +47,7 @@ Public Class FreeSelectionTest
             FormDriver.Pump()
             Assert.Equal("青果,精肉,", d.Ctl(Of Label)("lbl売上部門F").Text)
             d.PressKey(11)
-            Assert.Equal({1001L, 1002L, 1005L}, Extracted())
+            Assert.Equal({1001L, 1002L, 1005L}, FormDriver.Extracted())
         End Using
     End Sub
 
@@ -63,7 +59,7 @@ Public Class FreeSelectionTest
             FormDriver.Pump()
             Assert.Equal("大阪文具,", d.Ctl(Of Label)("lbl売上メーカーF").Text)
             d.PressKey(11)
-            Assert.Equal({1003L, 1004L}, Extracted())
+            Assert.Equal({1003L, 1004L}, FormDriver.Extracted())
 
             d.PressKey(3)
             FormDriver.WhenDialog(Of Frmメーカー選択.mFrmメーカー選択)(Sub(list) CheckCodes(list))
@@ -72,7 +68,7 @@ Public Class FreeSelectionTest
             Assert.Equal("", d.Ctl(Of Label)("lbl売上メーカーF").Text)
             d.Ctl(Of RadioButton)("rbn売上のみ").Checked = True
             d.PressKey(11)
-            Assert.Empty(Extracted())
+            Assert.Empty(FormDriver.Extracted())
         End Using
     End Sub
 

@@ -98,7 +98,7 @@ Namespace frmMASTER_GET
                 Case 9 : Return "SELECT CD, NM FROM MAKER WHERE KAISYA = @p0"
                 Case 13 : Return "SELECT SUB AS CD, NM FROM SNAME WHERE KAISYA = @p0 AND MAIN = @p1 AND SUB > 0"
                 Case 14 : Return "SELECT CD, NM FROM TANTO WHERE KAISYA = @p0"
-                Case 24 : Return "SELECT CD, NM FROM ZIPMF WHERE @p0 = @p0"
+                Case 24 : Return "SELECT CD, NM FROM ZIPMF"
             End Select
             Return Nothing
         End Function
@@ -137,24 +137,16 @@ Namespace FrmMCalender
         Public ReadOnly mclMCalender1 As New MonthCalendar()
         Public mblnOutFlag As Boolean
         Public mdtmOutDate As Date
-        ''' <summary>The selected day as text (Mono's MonthCalendar may not draw the day numbers).</summary>
-        Private ReadOnly lblDate As New Label()
 
         Public Sub New()
             Me.StartPosition = FormStartPosition.Manual
+            ' Under Mono the calendar draws its days only with a font named outright.
+            mclMCalender1.Font = New Font("Noto Sans CJK JP", 9.0F)
             mclMCalender1.Location = New Point(8, 8)
             mclMCalender1.MaxSelectionCount = 1
-            lblDate.SetBounds(8, mclMCalender1.Bottom + 4, 200, 20)
             Me.Controls.Add(mclMCalender1)
-            Me.Controls.Add(lblDate)
-            Me.ClientSize = New Size(Math.Max(mclMCalender1.Width + 16, 220), lblDate.Bottom + 44)
-            AddHandler mclMCalender1.DateChanged, Sub() lblDate.Text = mclMCalender1.SelectionStart.ToString("yyyy/MM/dd (ddd)")
+            Me.ClientSize = New Size(Math.Max(mclMCalender1.Width + 16, 200), mclMCalender1.Height + 56)
             AddHandler mclMCalender1.DateSelected, AddressOf OK_Click
-        End Sub
-
-        Protected Overrides Sub OnOpen()
-            mblnOutFlag = False
-            lblDate.Text = mclMCalender1.SelectionStart.ToString("yyyy/MM/dd (ddd)")
         End Sub
 
         Protected Overrides Sub OK_Click(ByVal sender As Object, ByVal e As EventArgs)

@@ -6,17 +6,30 @@ Imports Oracle.DataAccess.Client
 ''' <summary>What every master class holds: the connection, the common DB class and the company.</summary>
 ''' <summary>Runs a query on the stand-in connection; its values are given as @p0, @p1, ... in that order.</summary>
 Friend Module StubDb
+    Private Function NewCommand(ByVal cnn As OracleConnection, ByVal sql As String, ByVal values() As Object) As OracleCommand
+        Dim cmd As New OracleCommand(sql, cnn)
+        For i As Integer = 0 To values.Length - 1
+            cmd.Parameters.AddWithValue("@p" & i, values(i))
+        Next
+        Return cmd
+    End Function
+
     Function Query(ByVal cnn As OracleConnection, ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
         Dim dt As New DataTable
-        Using cmd As New OracleCommand(sql, cnn)
-            For i As Integer = 0 To values.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, values(i))
-            Next
+        Using cmd As OracleCommand = NewCommand(cnn, sql, values)
             Using reader As OracleDataReader = cmd.ExecuteReader()
                 dt.Load(reader)
             End Using
         End Using
         Return dt
+    End Function
+
+    ''' <summary>The first value of the first row; Nothing when there is no row or it is NULL.</summary>
+    Function Scalar(ByVal cnn As OracleConnection, ByVal sql As String, ByVal ParamArray values() As Object) As Object
+        Using cmd As OracleCommand = NewCommand(cnn, sql, values)
+            Dim value As Object = cmd.ExecuteScalar()
+            Return If(IsDBNull(value), Nothing, value)
+        End Using
     End Function
 End Module
 
@@ -27,6 +40,10 @@ Public MustInherit Class clsMasterBase
 
     Protected Function Query(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
         Return StubDb.Query(mcnnMate, sql, values)
+    End Function
+
+    Protected Function Scalar(ByVal sql As String, ByVal ParamArray values() As Object) As Object
+        Return StubDb.Scalar(mcnnMate, sql, values)
     End Function
 
     ''' <summary>Adds each CD / NM row of the query to a table whose columns the caller made.</summary>
@@ -84,11 +101,8 @@ Namespace clsZIPMF
         Public mstrZIPMF_Name As String
 
         Public Function fncZIPMF_Check() As Boolean
-            Dim dt As DataTable = Query("SELECT NM FROM ZIPMF WHERE CD = @p0", mintCD)
-            mstrZIPMF_Name = Nothing
-            If dt.Rows.Count = 0 Then Return False
-            mstrZIPMF_Name = CStr(dt.Rows(0)("NM"))
-            Return True
+            mstrZIPMF_Name = CStr(Scalar("SELECT NM FROM ZIPMF WHERE CD = @p0", mintCD))
+            Return mstrZIPMF_Name IsNot Nothing
         End Function
 
         Public Function fncSQL_DataTable_Index_Get(ByVal dt As DataTable) As Boolean
@@ -111,11 +125,8 @@ Namespace clsSNAME
         Public mstrSname_Name As String
 
         Public Function fncSname_Check() As Boolean
-            Dim dt As DataTable = Query("SELECT NM FROM SNAME WHERE KAISYA = @p0 AND MAIN = @p1 AND SUB = @p2", mintKAISYA, mintMain, mlngSub)
-            mstrSname_Name = Nothing
-            If dt.Rows.Count = 0 Then Return False
-            mstrSname_Name = CStr(dt.Rows(0)("NM"))
-            Return True
+            mstrSname_Name = CStr(Scalar("SELECT NM FROM SNAME WHERE KAISYA = @p0 AND MAIN = @p1 AND SUB = @p2", mintKAISYA, mintMain, mlngSub))
+            Return mstrSname_Name IsNot Nothing
         End Function
 
         ''' <summary>The names of main code mintMain (sub code 0, the caption, left out).</summary>
@@ -161,10 +172,8 @@ Namespace clsSYOHN
 
         ''' <summary>Reads product mudtSYOHN(0).mlngCD (its JAN code) into mudtSYOHN(0).mstrNM.</summary>
         Public Function fnc商品_get() As Boolean
-            Dim dt As DataTable = Query("SELECT NM FROM SYOHN WHERE KAISYA = @p0 AND JAN = @p1", mudtSYOHN(0).mintKAISYA, mudtSYOHN(0).mlngCD)
-            If dt.Rows.Count = 0 Then Return False
-            mudtSYOHN(0).mstrNM = CStr(dt.Rows(0)("NM"))
-            Return True
+            mudtSYOHN(0).mstrNM = CStr(Scalar("SELECT NM FROM SYOHN WHERE KAISYA = @p0 AND JAN = @p1", mudtSYOHN(0).mintKAISYA, mudtSYOHN(0).mlngCD))
+            Return mudtSYOHN(0).mstrNM IsNot Nothing
         End Function
     End Class
 End Namespace
@@ -176,11 +185,8 @@ Namespace clsHINBAN
         Public mstrHINBAN_NM As String
 
         Public Function Fnc品番_Check_2() As Boolean
-            Dim dt As DataTable = Query("SELECT NM FROM HINBAN WHERE KAISYA = @p0 AND HINBAN = @p1", mintKAISYA, mstrHINBAN)
-            mstrHINBAN_NM = Nothing
-            If dt.Rows.Count = 0 Then Return False
-            mstrHINBAN_NM = CStr(dt.Rows(0)("NM"))
-            Return True
+            mstrHINBAN_NM = CStr(Scalar("SELECT NM FROM HINBAN WHERE KAISYA = @p0 AND HINBAN = @p1", mintKAISYA, mstrHINBAN))
+            Return mstrHINBAN_NM IsNot Nothing
         End Function
     End Class
 End Namespace
@@ -202,9 +208,9 @@ Namespace clsKMF
 
         ''' <summary>The customer number (CD) of card code mudtKMF(0).mlngCCD.</summary>
         Public Function fnc顧客_get2() As Boolean
-            Dim dt As DataTable = Query("SELECT CD FROM KMF WHERE KAISYA = @p0 AND CCD = @p1 AND DELDATE = 0", mudtKMF(0).mintKAISYA, mudtKMF(0).mlngCCD)
-            If dt.Rows.Count = 0 Then Return False
-            mudtKMF(0).mlngCD = CLng(dt.Rows(0)("CD"))
+            Dim cd As Object = Scalar("SELECT CD FROM KMF WHERE KAISYA = @p0 AND CCD = @p1 AND DELDATE = 0", mudtKMF(0).mintKAISYA, mudtKMF(0).mlngCCD)
+            If cd Is Nothing Then Return False
+            mudtKMF(0).mlngCD = CLng(cd)
             Return True
         End Function
     End Class

@@ -94,24 +94,16 @@ Namespace clsCommDB
 
         ''' <summary>The database clock: mintSYSDATE yyyymmdd, mintSYSDATE_Time hhmmss.</summary>
         Public Sub pfcGetSysdate()
-            Using cmd As New OracleCommand("SELECT TO_CHAR(SYSDATE, 'YYYYMMDDHH24MISS') FROM DUAL", mcnnMate)
-                Dim s As String = CStr(cmd.ExecuteScalar())
-                mintSYSDATE = CInt(s.Substring(0, 8))
-                mintSYSDATE_Time = CInt(s.Substring(8, 6))
-            End Using
+            Dim s As String = CStr(StubDb.Scalar(mcnnMate, "SELECT TO_CHAR(SYSDATE, 'YYYYMMDDHH24MISS') FROM DUAL"))
+            mintSYSDATE = CInt(s.Substring(0, 8))
+            mintSYSDATE_Time = CInt(s.Substring(8, 6))
         End Sub
 
         ''' <summary>Message master text of (a, b) into mstrMsg_1; False when there is none.</summary>
         Public Function FncGET_MSG(ByVal intCD1 As Integer, ByVal intCD2 As Integer) As Boolean
-            mstrMsg_1 = ""
-            Using cmd As New OracleCommand("SELECT MSG FROM MSGMF WHERE CD1 = @cd1 AND CD2 = @cd2", mcnnMate)
-                cmd.Parameters.AddWithValue("@cd1", intCD1)
-                cmd.Parameters.AddWithValue("@cd2", intCD2)
-                Dim msg As Object = cmd.ExecuteScalar()
-                If msg Is Nothing OrElse IsDBNull(msg) Then Return False
-                mstrMsg_1 = CStr(msg)
-                Return True
-            End Using
+            Dim msg As Object = StubDb.Scalar(mcnnMate, "SELECT MSG FROM MSGMF WHERE CD1 = @p0 AND CD2 = @p1", intCD1, intCD2)
+            mstrMsg_1 = If(msg Is Nothing, "", CStr(msg))
+            Return msg IsNot Nothing
         End Function
 
         ''' <summary>Appends one line to ERR_yyyyMMdd.log in the log folder (LOG under the program

@@ -8,8 +8,7 @@ Public Class FieldEntryTest
     <Fact>
     Public Sub LeavingRange_EmptyTakesDefault_FromAboveToShowsMessage16_ValidRangeClears()
         Using d As New FormDriver()
-            d.Type("txt地区F", "3")
-            d.Type("txt地区T", "1")
+            d.TypeRange("地区", "3", "1")
             d.FocusOn("txt郵便番号F")
             Assert.Equal(Msg16, d.Keys.mcntFPstrMsg)
             Assert.Same(d.Ctl(Of Control)("txt地区T"), d.Form.ActiveControl)

@@ -96,6 +96,12 @@ Public Class FormDriver
         box.Text = text
     End Sub
 
+    ''' <summary>Types the From and To boxes of an item (txtXF, txtXT).</summary>
+    Public Sub TypeRange(ByVal item As String, ByVal fromText As String, ByVal toText As String)
+        Type("txt" & item & "F", fromText)
+        Type("txt" & item & "T", toText)
+    End Sub
+
     ''' <summary>Moves the focus to another control (the Tab key of a user).</summary>
     Public Sub FocusOn(ByVal name As String)
         Ctl(Of Control)(name).Focus()

@@ -282,14 +282,14 @@ Partial Class mFrmH1003KT
         'lbl売上メーカーF
         '
         Me.lbl売上メーカーF.Name = "lbl売上メーカーF"
-        Me.lbl売上メーカーF.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上メーカーF.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上メーカーF.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上メーカーF.Visible = False
         '
         'lbl売上メーカーT
         '
         Me.lbl売上メーカーT.Name = "lbl売上メーカーT"
-        Me.lbl売上メーカーT.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上メーカーT.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上メーカーT.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上メーカーT.Visible = False
         '
@@ -405,14 +405,14 @@ Partial Class mFrmH1003KT
         'lbl売上ゾーンF
         '
         Me.lbl売上ゾーンF.Name = "lbl売上ゾーンF"
-        Me.lbl売上ゾーンF.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上ゾーンF.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上ゾーンF.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上ゾーンF.Visible = False
         '
         'lbl売上ゾーンT
         '
         Me.lbl売上ゾーンT.Name = "lbl売上ゾーンT"
-        Me.lbl売上ゾーンT.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上ゾーンT.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上ゾーンT.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上ゾーンT.Visible = False
         '
@@ -493,33 +493,33 @@ Partial Class mFrmH1003KT
         'lblDM発行Note
         '
         Me.lblDM発行Note.Name = "lblDM発行Note"
-        Me.lblDM発行Note.Size = New System.Drawing.Size(440, 16)
+        Me.lblDM発行Note.Size = New System.Drawing.Size(440, 19)
         Me.lblDM発行Note.Visible = False
         '
         'lbl郵便番号F
         '
         Me.lbl郵便番号F.Name = "lbl郵便番号F"
-        Me.lbl郵便番号F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl郵便番号F.Size = New System.Drawing.Size(165, 19)
         Me.lbl郵便番号F.ForeColor = System.Drawing.Color.Blue
         Me.lbl郵便番号F.Visible = False
         '
         'lbl郵便番号T
         '
         Me.lbl郵便番号T.Name = "lbl郵便番号T"
-        Me.lbl郵便番号T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl郵便番号T.Size = New System.Drawing.Size(165, 19)
         Me.lbl郵便番号T.ForeColor = System.Drawing.Color.Blue
         Me.lbl郵便番号T.Visible = False
         '
         'lbl結婚Note
         '
         Me.lbl結婚Note.Name = "lbl結婚Note"
-        Me.lbl結婚Note.Size = New System.Drawing.Size(440, 16)
+        Me.lbl結婚Note.Size = New System.Drawing.Size(440, 19)
         Me.lbl結婚Note.Visible = False
         '
         'lbl性別Note
         '
         Me.lbl性別Note.Name = "lbl性別Note"
-        Me.lbl性別Note.Size = New System.Drawing.Size(440, 16)
+        Me.lbl性別Note.Size = New System.Drawing.Size(440, 19)
         Me.lbl性別Note.Visible = False
         '
         'lbl期間買上額から
@@ -1361,182 +1361,182 @@ Partial Class mFrmH1003KT
         'lbl加入店舗F
         '
         Me.lbl加入店舗F.Name = "lbl加入店舗F"
-        Me.lbl加入店舗F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl加入店舗F.Size = New System.Drawing.Size(165, 19)
         Me.lbl加入店舗F.ForeColor = System.Drawing.Color.Blue
         Me.lbl加入店舗F.Visible = False
         '
         'lbl加入店舗T
         '
         Me.lbl加入店舗T.Name = "lbl加入店舗T"
-        Me.lbl加入店舗T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl加入店舗T.Size = New System.Drawing.Size(165, 19)
         Me.lbl加入店舗T.ForeColor = System.Drawing.Color.Blue
         Me.lbl加入店舗T.Visible = False
         '
         'lbl担当者F
         '
         Me.lbl担当者F.Name = "lbl担当者F"
-        Me.lbl担当者F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl担当者F.Size = New System.Drawing.Size(165, 19)
         Me.lbl担当者F.ForeColor = System.Drawing.Color.Blue
         Me.lbl担当者F.Visible = False
         '
         'lbl担当者T
         '
         Me.lbl担当者T.Name = "lbl担当者T"
-        Me.lbl担当者T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl担当者T.Size = New System.Drawing.Size(165, 19)
         Me.lbl担当者T.ForeColor = System.Drawing.Color.Blue
         Me.lbl担当者T.Visible = False
         '
         'lbl地区F
         '
         Me.lbl地区F.Name = "lbl地区F"
-        Me.lbl地区F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl地区F.Size = New System.Drawing.Size(165, 19)
         Me.lbl地区F.ForeColor = System.Drawing.Color.Blue
         Me.lbl地区F.Visible = False
         '
         'lbl地区T
         '
         Me.lbl地区T.Name = "lbl地区T"
-        Me.lbl地区T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl地区T.Size = New System.Drawing.Size(165, 19)
         Me.lbl地区T.ForeColor = System.Drawing.Color.Blue
         Me.lbl地区T.Visible = False
         '
         'lblランクF
         '
         Me.lblランクF.Name = "lblランクF"
-        Me.lblランクF.Size = New System.Drawing.Size(165, 16)
+        Me.lblランクF.Size = New System.Drawing.Size(165, 19)
         Me.lblランクF.ForeColor = System.Drawing.Color.Blue
         Me.lblランクF.Visible = False
         '
         'lblランクT
         '
         Me.lblランクT.Name = "lblランクT"
-        Me.lblランクT.Size = New System.Drawing.Size(165, 16)
+        Me.lblランクT.Size = New System.Drawing.Size(165, 19)
         Me.lblランクT.ForeColor = System.Drawing.Color.Blue
         Me.lblランクT.Visible = False
         '
         'lbl商圏F
         '
         Me.lbl商圏F.Name = "lbl商圏F"
-        Me.lbl商圏F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl商圏F.Size = New System.Drawing.Size(165, 19)
         Me.lbl商圏F.ForeColor = System.Drawing.Color.Blue
         Me.lbl商圏F.Visible = False
         '
         'lbl商圏T
         '
         Me.lbl商圏T.Name = "lbl商圏T"
-        Me.lbl商圏T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl商圏T.Size = New System.Drawing.Size(165, 19)
         Me.lbl商圏T.ForeColor = System.Drawing.Color.Blue
         Me.lbl商圏T.Visible = False
         '
         'lbl抽出リストF
         '
         Me.lbl抽出リストF.Name = "lbl抽出リストF"
-        Me.lbl抽出リストF.Size = New System.Drawing.Size(165, 16)
+        Me.lbl抽出リストF.Size = New System.Drawing.Size(165, 19)
         Me.lbl抽出リストF.ForeColor = System.Drawing.Color.Blue
         Me.lbl抽出リストF.Visible = False
         '
         'lbl抽出リストT
         '
         Me.lbl抽出リストT.Name = "lbl抽出リストT"
-        Me.lbl抽出リストT.Size = New System.Drawing.Size(165, 16)
+        Me.lbl抽出リストT.Size = New System.Drawing.Size(165, 19)
         Me.lbl抽出リストT.ForeColor = System.Drawing.Color.Blue
         Me.lbl抽出リストT.Visible = False
         '
         'lbl自由区分1F
         '
         Me.lbl自由区分1F.Name = "lbl自由区分1F"
-        Me.lbl自由区分1F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分1F.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分1F.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分1F.Visible = False
         '
         'lbl自由区分1T
         '
         Me.lbl自由区分1T.Name = "lbl自由区分1T"
-        Me.lbl自由区分1T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分1T.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分1T.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分1T.Visible = False
         '
         'lbl自由区分2F
         '
         Me.lbl自由区分2F.Name = "lbl自由区分2F"
-        Me.lbl自由区分2F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分2F.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分2F.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分2F.Visible = False
         '
         'lbl自由区分2T
         '
         Me.lbl自由区分2T.Name = "lbl自由区分2T"
-        Me.lbl自由区分2T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分2T.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分2T.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分2T.Visible = False
         '
         'lbl自由区分3F
         '
         Me.lbl自由区分3F.Name = "lbl自由区分3F"
-        Me.lbl自由区分3F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分3F.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分3F.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分3F.Visible = False
         '
         'lbl自由区分3T
         '
         Me.lbl自由区分3T.Name = "lbl自由区分3T"
-        Me.lbl自由区分3T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分3T.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分3T.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分3T.Visible = False
         '
         'lbl自由区分4F
         '
         Me.lbl自由区分4F.Name = "lbl自由区分4F"
-        Me.lbl自由区分4F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分4F.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分4F.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分4F.Visible = False
         '
         'lbl自由区分4T
         '
         Me.lbl自由区分4T.Name = "lbl自由区分4T"
-        Me.lbl自由区分4T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分4T.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分4T.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分4T.Visible = False
         '
         'lbl自由区分5F
         '
         Me.lbl自由区分5F.Name = "lbl自由区分5F"
-        Me.lbl自由区分5F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分5F.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分5F.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分5F.Visible = False
         '
         'lbl自由区分5T
         '
         Me.lbl自由区分5T.Name = "lbl自由区分5T"
-        Me.lbl自由区分5T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分5T.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分5T.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分5T.Visible = False
         '
         'lbl自由区分6F
         '
         Me.lbl自由区分6F.Name = "lbl自由区分6F"
-        Me.lbl自由区分6F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分6F.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分6F.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分6F.Visible = False
         '
         'lbl自由区分6T
         '
         Me.lbl自由区分6T.Name = "lbl自由区分6T"
-        Me.lbl自由区分6T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl自由区分6T.Size = New System.Drawing.Size(165, 19)
         Me.lbl自由区分6T.ForeColor = System.Drawing.Color.Blue
         Me.lbl自由区分6T.Visible = False
         '
         'lbl職業F
         '
         Me.lbl職業F.Name = "lbl職業F"
-        Me.lbl職業F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl職業F.Size = New System.Drawing.Size(165, 19)
         Me.lbl職業F.ForeColor = System.Drawing.Color.Blue
         Me.lbl職業F.Visible = False
         '
         'lbl職業T
         '
         Me.lbl職業T.Name = "lbl職業T"
-        Me.lbl職業T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl職業T.Size = New System.Drawing.Size(165, 19)
         Me.lbl職業T.ForeColor = System.Drawing.Color.Blue
         Me.lbl職業T.Visible = False
         '
@@ -1633,14 +1633,14 @@ Partial Class mFrmH1003KT
         'lbl売上店舗F
         '
         Me.lbl売上店舗F.Name = "lbl売上店舗F"
-        Me.lbl売上店舗F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上店舗F.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上店舗F.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上店舗F.Visible = False
         '
         'lbl売上店舗T
         '
         Me.lbl売上店舗T.Name = "lbl売上店舗T"
-        Me.lbl売上店舗T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上店舗T.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上店舗T.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上店舗T.Visible = False
         '
@@ -1692,14 +1692,14 @@ Partial Class mFrmH1003KT
         'lbl売上部門F
         '
         Me.lbl売上部門F.Name = "lbl売上部門F"
-        Me.lbl売上部門F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上部門F.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上部門F.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上部門F.Visible = False
         '
         'lbl売上部門T
         '
         Me.lbl売上部門T.Name = "lbl売上部門T"
-        Me.lbl売上部門T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上部門T.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上部門T.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上部門T.Visible = False
         '
@@ -1780,14 +1780,14 @@ Partial Class mFrmH1003KT
         'lbl売上商品F
         '
         Me.lbl売上商品F.Name = "lbl売上商品F"
-        Me.lbl売上商品F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上商品F.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上商品F.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上商品F.Visible = False
         '
         'lbl売上商品T
         '
         Me.lbl売上商品T.Name = "lbl売上商品T"
-        Me.lbl売上商品T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上商品T.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上商品T.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上商品T.Visible = False
         '
@@ -1961,14 +1961,14 @@ Partial Class mFrmH1003KT
         'lbl売上品番F
         '
         Me.lbl売上品番F.Name = "lbl売上品番F"
-        Me.lbl売上品番F.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上品番F.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上品番F.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上品番F.Visible = False
         '
         'lbl売上品番T
         '
         Me.lbl売上品番T.Name = "lbl売上品番T"
-        Me.lbl売上品番T.Size = New System.Drawing.Size(165, 16)
+        Me.lbl売上品番T.Size = New System.Drawing.Size(165, 19)
         Me.lbl売上品番T.ForeColor = System.Drawing.Color.Blue
         Me.lbl売上品番T.Visible = False
         '

@@ -3,7 +3,6 @@
 ' connection the program hands it; written from how the program calls them.
 Imports Oracle.DataAccess.Client
 
-''' <summary>What every master class holds: the connection, the common DB class and the company.</summary>
 ''' <summary>Runs a query on the stand-in connection; its values are given as @p0, @p1, ... in that order.</summary>
 Friend Module StubDb
     Private Function NewCommand(ByVal cnn As OracleConnection, ByVal sql As String, ByVal values() As Object) As OracleCommand
@@ -33,6 +32,7 @@ Friend Module StubDb
     End Function
 End Module
 
+''' <summary>What every master class holds: the connection, the common DB class and the company.</summary>
 Public MustInherit Class clsMasterBase
     Public mcnnMate As OracleConnection
     Public mobjcommDB As clsCommDB.mclsCommDB

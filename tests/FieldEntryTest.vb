@@ -48,7 +48,13 @@ Public Class FieldEntryTest
             Assert.Equal("100-0001", d.Ctl(Of TextBox)("txt郵便番号F").Text)
             Assert.Equal("ﾄｳｷｮｳﾄ ﾁﾖﾀﾞｸ ﾁﾖﾀﾞ", d.Ctl(Of Label)("lbl郵便番号F").Text)
             Assert.Equal("佐藤　花子", d.Ctl(Of Label)("lbl担当者F").Text)
-            Assert.Equal("郊外店", d.Ctl(Of Label)("lbl加入店舗F").Text)
+            Dim storeName As Label = d.Ctl(Of Label)("lbl加入店舗F")
+            Assert.Equal("郊外店", storeName.Text)
+            Using drawn As New Bitmap(storeName.Width, storeName.Height)
+                storeName.DrawToBitmap(drawn, New Rectangle(Point.Empty, storeName.Size))
+                Assert.True(Enumerable.Range(0, drawn.Width * drawn.Height).Any(
+                    Function(i) drawn.GetPixel(i Mod drawn.Width, i \ drawn.Width).ToArgb() = storeName.ForeColor.ToArgb()))
+            End Using
             Assert.Equal("プラチナ", d.Ctl(Of Label)("lbl自由区分1F").Text)
             Assert.Equal("本店", d.Ctl(Of Label)("lbl発行店舗名").Text)
             Assert.Equal("会員種別", gstrFreeCodeName(0))

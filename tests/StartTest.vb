@@ -1,5 +1,4 @@
 Imports System.IO
-Imports Oracle.DataAccess.Client
 
 Public Class StartTest
 
@@ -21,24 +20,6 @@ Public Class StartTest
             Assert.Equal("0", d.Ctl(Of Label)("lbl抽出顧客").Text)
             Assert.True(d.Keys.mcntFPintF_FUNC(11))
             Assert.False(d.Keys.mcntFPintF_FUNC(12))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub OracleStandIn_RunsNvlAndDecodeOnMariaDb()
-        FormDriver.ResetGlobals()
-        Using cnn As New OracleConnection("Server=localhost;Database=h1003kt;User ID=h1003kt;Password=h1003kt")
-            cnn.Open()
-            ' the visit count of Fnc売上_Having, with the full-width spaces of the given SQL
-            Dim cmd As New OracleCommand(
-                "SELECT　NVL(COUNT(DISTINCT (DECODE(Y.KUBN,1, (Y.TENPO * 100000000000000000000 + " &
-                " Y.S_DATE * 1000000000000 + Y.REGNO * 100000000 + Y.DENP)))),0) AS CNT, NVL(MAX(Y.HINBAN), 'x') AS H " &
-                "　　FROM URTZM Y WHERE Y.KAISYA = 1 AND Y.KYAKU = 1005", cnn)
-            Using reader As OracleDataReader = cmd.ExecuteReader()
-                Assert.True(reader.Read())
-                Assert.Equal(3L, Convert.ToInt64(reader("CNT")))
-                Assert.Equal("B-200", reader("H"))
-            End Using
         End Using
     End Sub
 

@@ -284,13 +284,13 @@ Partial Public Class mFrmH1003KT
                                 ByVal strSQL As String) As Boolean
 
         fncSQL_EXEC = False
+        Dim dbReader As OracleDataReader = Nothing
         Try
             With gcmdMate
                 .CommandText = strSQL
                 .Connection = gcnnMate
             End With
             'SQL文実行
-            Dim dbReader As OracleDataReader
 
             dbReader = gcmdMate.ExecuteReader
             ' Cleared first so rows from an earlier query never stay mixed into the new result.
@@ -300,8 +300,9 @@ Partial Public Class mFrmH1003KT
 
             Exit Function
         Catch ex As Exception
-            ' Any failure is only logged with the SQL text. No exception reaches the caller, which
-            ' sees False.
+            ' Any failure is logged with the SQL text and a reader left open is closed. No exception
+            ' reaches the caller, which sees False.
+            If dbReader IsNot Nothing Then dbReader.Close()
             gobjCommDB.psbログ出力ERR(strPROGID, strSQL, Nothing)
         End Try
 
@@ -319,8 +320,8 @@ Partial Public Class mFrmH1003KT
         '
         Dim strSQL As String = " SELECT NVL(A.CD , 0 ) CD FROM KMF A ,"
         ' V holds the highest CCD for each customer number among live rows of this company. The
-        ' later V.WCCD = A.CCD keeps only customer rows whose CCD equals one of those maxima.
-        strSQL = strSQL & "  ( SELECT MAX(NVL(W.CCD, 0)) AS WCCD FROM KMF W " & _
+        ' later V.WCD = A.CD AND V.WCCD = A.CCD keeps only each customer's own latest row.
+        strSQL = strSQL & "  ( SELECT W.CD AS WCD, MAX(NVL(W.CCD, 0)) AS WCCD FROM KMF W " & _
                     " WHERE W.KAISYA= " & gintIni会社 & _
                     "   AND W.DELDATE =  0 " & _
                     "   GROUP BY W.CD ) V , "
@@ -353,7 +354,7 @@ Partial Public Class mFrmH1003KT
                             "   AND A.DELDATE = 0 " & _
                             "   AND A.CD  = Z.ZCD "
         '00020)変更(S)
-        strSQL2 = strSQL2 & " AND V.WCCD = A.CCD "
+        strSQL2 = strSQL2 & " AND V.WCD = A.CD AND V.WCCD = A.CCD "
         '00020)変更(E)
         '
         sqlSTR = strSQL & strSQL1 & Where1 & GroupBy1 & Having1 & strSQL2

@@ -31,8 +31,9 @@ Partial Public Class mFrmH1003KT
 #End Region
 #Region "画面入力データ取得"
     ''' <summary>
-    ''' Each block loads and binds only when its item's flag is 1. The F and T combos of a range are
-    ''' bound to the same table.
+    ''' Each block loads and binds only when its item's flag is 1. The F and T combos of a range show
+    ''' the same table, the T combo (and any further combo on it) through its own view, so that each
+    ''' keeps its own position.
     ''' </summary>
     Private Sub subCboデータ設定()
 
@@ -45,7 +46,7 @@ Partial Public Class mFrmH1003KT
             Call subGetTenpoNM()
             cbo加入店舗F.DataSource = gdtbTenpo
             cbo加入店舗F.DisplayMember = "NM"
-            cbo加入店舗T.DataSource = gdtbTenpo
+            cbo加入店舗T.DataSource = New DataView(gdtbTenpo)
             cbo加入店舗T.DisplayMember = "NM"
         End If
         '##############################
@@ -57,7 +58,7 @@ Partial Public Class mFrmH1003KT
             Call subGetTantoNM()
             cbo担当者F.DataSource = gdtbTanto
             cbo担当者F.DisplayMember = "NM"
-            cbo担当者T.DataSource = gdtbTanto
+            cbo担当者T.DataSource = New DataView(gdtbTanto)
             cbo担当者T.DisplayMember = "NM"
         End If
         If gudt項目Data(4).mintFlag = 1 Then
@@ -66,7 +67,7 @@ Partial Public Class mFrmH1003KT
 
             cbo地区F.DataSource = gdtbChiku
             cbo地区F.DisplayMember = "NM"
-            cbo地区T.DataSource = gdtbChiku
+            cbo地区T.DataSource = New DataView(gdtbChiku)
             cbo地区T.DisplayMember = "NM"
         End If
         If gudt項目Data(17).mintFlag = 1 Then
@@ -75,7 +76,7 @@ Partial Public Class mFrmH1003KT
 
             cbo自由区分1F.DataSource = gdtbFree1
             cbo自由区分1F.DisplayMember = "NM"
-            cbo自由区分1T.DataSource = gdtbFree1
+            cbo自由区分1T.DataSource = New DataView(gdtbFree1)
             cbo自由区分1T.DisplayMember = "NM"
 
             ' Main code 91 with sub 0 holds the caption for free category 1. It is stored at index
@@ -97,7 +98,7 @@ Partial Public Class mFrmH1003KT
 
             cbo自由区分2F.DataSource = gdtbFree2
             cbo自由区分2F.DisplayMember = "NM"
-            cbo自由区分2T.DataSource = gdtbFree2
+            cbo自由区分2T.DataSource = New DataView(gdtbFree2)
             cbo自由区分2T.DisplayMember = "NM"
 
             gobjSName.mintKaisya = gintIni会社
@@ -116,7 +117,7 @@ Partial Public Class mFrmH1003KT
 
             cbo自由区分3F.DataSource = gdtbFree3
             cbo自由区分3F.DisplayMember = "NM"
-            cbo自由区分3T.DataSource = gdtbFree3
+            cbo自由区分3T.DataSource = New DataView(gdtbFree3)
             cbo自由区分3T.DisplayMember = "NM"
 
             gobjSName.mintKaisya = gintIni会社
@@ -135,7 +136,7 @@ Partial Public Class mFrmH1003KT
 
             cbo自由区分4F.DataSource = gdtbFree4
             cbo自由区分4F.DisplayMember = "NM"
-            cbo自由区分4T.DataSource = gdtbFree4
+            cbo自由区分4T.DataSource = New DataView(gdtbFree4)
             cbo自由区分4T.DisplayMember = "NM"
 
             gobjSName.mintKaisya = gintIni会社
@@ -154,7 +155,7 @@ Partial Public Class mFrmH1003KT
 
             cbo自由区分5F.DataSource = gdtbFree5
             cbo自由区分5F.DisplayMember = "NM"
-            cbo自由区分5T.DataSource = gdtbFree5
+            cbo自由区分5T.DataSource = New DataView(gdtbFree5)
             cbo自由区分5T.DisplayMember = "NM"
 
             gobjSName.mintKaisya = gintIni会社
@@ -173,7 +174,7 @@ Partial Public Class mFrmH1003KT
 
             cbo自由区分6F.DataSource = gdtbFree6
             cbo自由区分6F.DisplayMember = "NM"
-            cbo自由区分6T.DataSource = gdtbFree6
+            cbo自由区分6T.DataSource = New DataView(gdtbFree6)
             cbo自由区分6T.DisplayMember = "NM"
 
             gobjSName.mintKaisya = gintIni会社
@@ -189,10 +190,10 @@ Partial Public Class mFrmH1003KT
         ' No list is loaded here. The sales store combos take whatever gdtbTenpo holds, and the
         ' joining-store block above fills it only when item 2 is on.
         If gudt項目Data(24).mintFlag = 1 Then
-            cbo売上店舗F.DataSource = gdtbTenpo
+            cbo売上店舗F.DataSource = New DataView(gdtbTenpo)
             cbo売上店舗F.DisplayMember = "NM"
 
-            cbo売上店舗T.DataSource = gdtbTenpo
+            cbo売上店舗T.DataSource = New DataView(gdtbTenpo)
             cbo売上店舗T.DisplayMember = "NM"
         End If
 
@@ -202,7 +203,7 @@ Partial Public Class mFrmH1003KT
 
             cbo売上メーカーF.DataSource = gdtbMaker
             cbo売上メーカーF.DisplayMember = "NM"
-            cbo売上メーカーT.DataSource = gdtbMaker
+            cbo売上メーカーT.DataSource = New DataView(gdtbMaker)
             cbo売上メーカーT.DisplayMember = "NM"
 
         End If
@@ -212,7 +213,7 @@ Partial Public Class mFrmH1003KT
 
             cbo売上部門F.DataSource = gdtbBumon
             cbo売上部門F.DisplayMember = "NM"
-            cbo売上部門T.DataSource = gdtbBumon
+            cbo売上部門T.DataSource = New DataView(gdtbBumon)
             cbo売上部門T.DisplayMember = "NM"
         End If
 
@@ -220,7 +221,7 @@ Partial Public Class mFrmH1003KT
 
             Call subGetTenpoNM()
 
-            cbo発行店舗.DataSource = gdtbTenpo
+            cbo発行店舗.DataSource = New DataView(gdtbTenpo)
             cbo発行店舗.DisplayMember = "NM"
 
         End If
@@ -231,7 +232,7 @@ Partial Public Class mFrmH1003KT
 
             cbo売上ゾーンF.DataSource = gdtbZone
             cbo売上ゾーンF.DisplayMember = "NM"
-            cbo売上ゾーンT.DataSource = gdtbZone
+            cbo売上ゾーンT.DataSource = New DataView(gdtbZone)
             cbo売上ゾーンT.DisplayMember = "NM"
         End If
     End Sub
@@ -465,6 +466,7 @@ Partial Public Class mFrmH1003KT
 
                 Dim Setting As New FrmH1003KT_設定()
                 Setting.ShowDialog()
+                Setting.Dispose()
                 Setting = Nothing
 
                 CntFP.cntsubFP_Disp(1)

@@ -329,6 +329,7 @@ Partial Public Class mFrmH1003KT
 
         End With
 
+        fMASGET.Dispose()
         fMASGET = Nothing
 
     End Sub

@@ -139,8 +139,9 @@ Partial Public Class mFrmH1003KT
 
                     ' Slashes are removed and the digits are rebuilt as 0000/00/00, so the field
                     ' gives the same text whether or not it was typed with slashes. If that text
-                    ' is not a real day, the calendar opens on gintSTART_Date instead.
-                    If IsDate(Format(CInt(Replace(txt入会日付F.Text, "/", "")), "0000/00/00")) Then
+                    ' is not a real day (Val reads only the leading digits of other text), the
+                    ' calendar opens on gintSTART_Date instead.
+                    If IsDate(Format(Val(Replace(txt入会日付F.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt入会日付F.Text, "/", "")), "0000/00/00")
                     Else
                         .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
@@ -153,7 +154,7 @@ Partial Public Class mFrmH1003KT
                     ' sits under its own box.
                     .Left = ModH1003KT_Main.gudt項目Data(13).mintPosX + 277 + 168
 
-                    If IsDate(Format(CInt(Replace(txt入会日付T.Text, "/", "")), "0000/00/00")) Then
+                    If IsDate(Format(Val(Replace(txt入会日付T.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt入会日付T.Text, "/", "")), "0000/00/00")
                     Else
                         .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
@@ -164,7 +165,7 @@ Partial Public Class mFrmH1003KT
                     .Top = ModH1003KT_Main.gudt項目Data(14).mintPosY + 21
                     .Left = ModH1003KT_Main.gudt項目Data(14).mintPosX + 277
 
-                    If IsDate(Format(CInt(Replace(txt集計期間F.Text, "/", "")), "0000/00/00")) Then
+                    If IsDate(Format(Val(Replace(txt集計期間F.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt集計期間F.Text, "/", "")), "0000/00/00")
                     Else
                         .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
@@ -175,7 +176,7 @@ Partial Public Class mFrmH1003KT
                     .Top = ModH1003KT_Main.gudt項目Data(14).mintPosY + 21
                     .Left = ModH1003KT_Main.gudt項目Data(14).mintPosX + 277 + 168
 
-                    If IsDate(Format(CInt(Replace(txt集計期間T.Text, "/", "")), "0000/00/00")) Then
+                    If IsDate(Format(Val(Replace(txt集計期間T.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt集計期間T.Text, "/", "")), "0000/00/00")
                     Else
                         .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
@@ -186,7 +187,7 @@ Partial Public Class mFrmH1003KT
                     .Top = ModH1003KT_Main.gudt項目Data(15).mintPosY + 21
                     .Left = ModH1003KT_Main.gudt項目Data(15).mintPosX + 277
 
-                    If IsDate(Format(CInt(Replace(txt最終来店日F.Text, "/", "")), "0000/00/00")) Then
+                    If IsDate(Format(Val(Replace(txt最終来店日F.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt最終来店日F.Text, "/", "")), "0000/00/00")
                     Else
                         .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
@@ -197,7 +198,7 @@ Partial Public Class mFrmH1003KT
                     .Top = ModH1003KT_Main.gudt項目Data(15).mintPosY + 21
                     .Left = ModH1003KT_Main.gudt項目Data(15).mintPosX + 277 + 168
 
-                    If IsDate(Format(CInt(Replace(txt最終来店日T.Text, "/", "")), "0000/00/00")) Then
+                    If IsDate(Format(Val(Replace(txt最終来店日T.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt最終来店日T.Text, "/", "")), "0000/00/00")
                     Else
                         .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
@@ -208,7 +209,7 @@ Partial Public Class mFrmH1003KT
                     .Top = ModH1003KT_Main.gudt項目Data(23).mintPosY + 21
                     .Left = ModH1003KT_Main.gudt項目Data(23).mintPosX + 277
 
-                    If IsDate(Format(CInt(Replace(txt売上日付F.Text, "/", "")), "0000/00/00")) Then
+                    If IsDate(Format(Val(Replace(txt売上日付F.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt売上日付F.Text, "/", "")), "0000/00/00")
                     Else
                         .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
@@ -219,7 +220,7 @@ Partial Public Class mFrmH1003KT
                     .Top = ModH1003KT_Main.gudt項目Data(23).mintPosY + 21
                     .Left = ModH1003KT_Main.gudt項目Data(23).mintPosX + 277 + 168
 
-                    If IsDate(Format(CInt(Replace(txt売上日付T.Text, "/", "")), "0000/00/00")) Then
+                    If IsDate(Format(Val(Replace(txt売上日付T.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt売上日付T.Text, "/", "")), "0000/00/00")
                     Else
                         .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
@@ -230,7 +231,7 @@ Partial Public Class mFrmH1003KT
                     .Top = ModH1003KT_Main.gudt項目Data(29).mintPosY + 21
                     .Left = ModH1003KT_Main.gudt項目Data(29).mintPosX + 277
 
-                    If IsDate(Format(CInt(Replace(txt有効日付F.Text, "/", "")), "0000/00/00")) Then
+                    If IsDate(Format(Val(Replace(txt有効日付F.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt有効日付F.Text, "/", "")), "0000/00/00")
                     Else
                         .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
@@ -241,7 +242,7 @@ Partial Public Class mFrmH1003KT
                     .Top = ModH1003KT_Main.gudt項目Data(29).mintPosY + 21
                     .Left = ModH1003KT_Main.gudt項目Data(29).mintPosX + 277 + 168
 
-                    If IsDate(Format(CInt(Replace(txt有効日付T.Text, "/", "")), "0000/00/00")) Then
+                    If IsDate(Format(Val(Replace(txt有効日付T.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt有効日付T.Text, "/", "")), "0000/00/00")
                     Else
                         .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
@@ -288,6 +289,7 @@ Partial Public Class mFrmH1003KT
             End If
 
         End With
+        hFrmMclMCalender_Get.Dispose()
         hFrmMclMCalender_Get = Nothing
 
 DEF_TEXT_HEDBUTTOM:

@@ -229,7 +229,7 @@ Partial Public Class mFrmH1003KT
         strSQL &= "SELECT "
         strSQL &= "    NVL(A.CD , 0 )  AS CD "
         strSQL &= "  FROM KMF A "
-        strSQL &= " , ( SELECT MAX(NVL(W.CCD, 0)) AS WCCD FROM KMF W "
+        strSQL &= " , ( SELECT W.CD AS WCD, MAX(NVL(W.CCD, 0)) AS WCCD FROM KMF W "
         strSQL &= " WHERE W.KAISYA= " & gintIni会社
         strSQL &= "   AND W.DELDATE =  0 "
         strSQL &= "   GROUP BY W.CD ) V "
@@ -252,8 +252,8 @@ Partial Public Class mFrmH1003KT
         End If
 
         ' V holds the largest CCD per CD among undeleted rows of this company; A rows are kept
-        ' only where CCD equals one of those values.
-        strSQL &= " AND V.WCCD = A.CCD "
+        ' only where both CD and CCD equal V's, that is each customer's latest row.
+        strSQL &= " AND V.WCD = A.CD AND V.WCCD = A.CCD "
         strSQL &= "ORDER BY 1 "
 
         Fnc顧客_MakeSQL = strSQL

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports Oracle.DataAccess.Client
 
 Public Class ExtractionTest
 
@@ -42,19 +43,36 @@ Public Class ExtractionTest
         End Using
     End Sub
 
+    ''' <summary>Customer 1009 has one row, with the CCD of 1005's older row (性別 1; 1005's latest has 3).</summary>
     <Fact>
-    Public Sub F11_Both_CustomerAndSalesCriteria()
+    Public Sub F11_CustomersOnlyAndBoth_ReadEachCustomersOwnLatestRow()
         Using d As New FormDriver()
-            d.Ctl(Of RadioButton)("rbn全対象").Checked = True
-            FormDriver.Pump()
-            d.TypeRange("性別", "1", "1")
-            d.FocusOn("txt顧客F")
-            d.Ctl(Of TabControl)("Tab選択").SelectedIndex = 1
-            FormDriver.Pump()
-            d.TypeRange("売上ゾーン", "1", "1")
-            d.FocusOn("txt売上日付F")
-            d.PressKey(11)
-            Assert.Equal({1001L}, FormDriver.Extracted())          ' 性別 1: 1001 1003 1007; ゾーン 1: 1001 1002 1005
+            Using insert As New OracleCommand("INSERT INTO KMF (KAISYA, CD, CCD) VALUES (1, 1009, @ccd)", gcnnMate)
+                insert.Parameters.AddWithValue("@ccd", 10051L)
+                insert.ExecuteNonQuery()
+            End Using
+            Try
+                d.TypeRange("性別", "1", "1")
+                d.FocusOn("txt顧客F")
+                d.PressKey(11)
+                Assert.Equal({1001L, 1003L, 1007L}, FormDriver.Extracted())
+
+                d.PressKey(3)
+                d.Ctl(Of RadioButton)("rbn全対象").Checked = True
+                FormDriver.Pump()
+                d.TypeRange("性別", "1", "1")
+                d.FocusOn("txt顧客F")
+                d.Ctl(Of TabControl)("Tab選択").SelectedIndex = 1
+                FormDriver.Pump()
+                d.TypeRange("売上ゾーン", "1", "1")
+                d.FocusOn("txt売上日付F")
+                d.PressKey(11)
+                Assert.Equal({1001L}, FormDriver.Extracted())          ' ゾーン 1: 1001 1002 1005
+            Finally
+                Using delete As New OracleCommand("DELETE FROM KMF WHERE CD = 1009", gcnnMate)
+                    delete.ExecuteNonQuery()
+                End Using
+            End Try
         End Using
     End Sub
 

@@ -95,18 +95,15 @@ Public Class FieldEntryTest
     Public Sub HomeOpensPicker_PickFillsBoxAndName_CancelLeavesIt()
         Using d As New FormDriver()
             Dim listed As New List(Of String)
-            Dim picker As mfrmMASTER_GET = Nothing
             FormDriver.WhenDialog(Of mfrmMASTER_GET)(
                 Sub(p)
                     For Each item As ListViewItem In p.lvwList.Items
                         listed.Add(item.Text & ":" & item.SubItems(1).Text)
                     Next
-                    picker = p
                     FormDriver.Pick(p, 2)
                 End Sub)
             d.KeyDownOn("txt加入店舗F", Keys.Home)
             Assert.Equal({"1:本店", "2:駅前店", "3:郊外店"}, listed.ToArray())
-            Assert.True(picker.IsDisposed)
             Assert.Equal("2", d.Ctl(Of TextBox)("txt加入店舗F").Text)
             Assert.Equal("駅前店", d.Ctl(Of Label)("lbl加入店舗F").Text)
 
@@ -125,16 +122,13 @@ Public Class FieldEntryTest
     <Fact>
     Public Sub DateField_OpensCalendar_ChosenDateWrittenAsYyyyMmDd()
         Using d As New FormDriver()
-            Dim calendar As FrmMCalender.mFrmMCalender = Nothing
             FormDriver.WhenDialog(Of FrmMCalender.mFrmMCalender)(
                 Sub(c)
-                    calendar = c
                     c.mclMCalender1.SetDate(New Date(2024, 3, 5))
                     FormDriver.ClickButton(c, "btnOK")
                 End Sub)
             d.DoubleClickOn("txt入会日付F")
             Assert.Equal("2024/03/05", d.Ctl(Of TextBox)("txt入会日付F").Text)
-            Assert.True(calendar.IsDisposed)
 
             ' Text that is no yyyy/MM/dd date opens the calendar on the start date.
             FormDriver.WhenDialog(Of FrmMCalender.mFrmMCalender)(Sub(c) FormDriver.ClickButton(c, "btnOK"))

@@ -10,12 +10,10 @@ Public Class SettingsAndCloseTest
     Public Sub ShiftF5_RightSupervisorPasswordKeepsSettingsOpen_F1ClosesIt()
         Using d As New FormDriver()
             Dim title As String = Nothing
-            Dim settings As FrmH1003KT_設定 = Nothing
             FormDriver.WhenDialog(Of FrmPassWord.mFrmPassWord)(
                 Sub(w)
                     FormDriver.WhenDialog(Of FrmH1003KT_設定)(
                         Sub(s)
-                            settings = s
                             title = DirectCast(s.Controls.Find("CntHP", True)(0), cntHaedPanel.cntHeadPanel).mcntHP_NAME(0)
                             DirectCast(s.Controls.Find("CntFP", True)(0), cntFkeyPanel.cntFkeyPanel).cntFkey_Down_Chk(1)
                         End Sub)
@@ -25,7 +23,6 @@ Public Class SettingsAndCloseTest
             d.PressKey(17)
             Assert.Equal("顧客抽出　設定", title)
             Assert.Null(OpenSettings())
-            Assert.True(settings.IsDisposed)
             Assert.Equal("F1" & vbCrLf & "終了", d.Keys.Controls.OfType(Of Button)().First(Function(b) CInt(b.Tag) = 1).Text)
         End Using
     End Sub

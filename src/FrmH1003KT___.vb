@@ -33,17 +33,17 @@ Public Class FrmH1003KT_設定
 
         'ファンクションキーの初期値設定
         'F1　終了
-        CntFP.mcntFPintF_FUNC(1) = True
-        CntFP.mcntFPstrL_NAME(1) = "F1"                                 'ラベル名
-        CntFP.mcntFPstrB_NAME(1) = "終了"                               'ボタン名
-        CntFP.mcntFPcolBColor(1) = Color.LightCoral                     '背景色
-        CntFP.mcntFPcolFColor(1) = Color.Black                          '前景色
+        CntFP.mcntFPintF_FUNC(F終了) = True
+        CntFP.mcntFPstrL_NAME(F終了) = "F1"                                 'ラベル名
+        CntFP.mcntFPstrB_NAME(F終了) = "終了"                               'ボタン名
+        CntFP.mcntFPcolBColor(F終了) = Color.LightCoral                     '背景色
+        CntFP.mcntFPcolFColor(F終了) = Color.Black                          '前景色
         'F3   中止
-        CntFP.mcntFPintF_FUNC(3) = True
-        CntFP.mcntFPstrL_NAME(3) = "F3"                                 'ラベル名
-        CntFP.mcntFPstrB_NAME(3) = "中止"                               'ボタン名
-        CntFP.mcntFPcolBColor(3) = Color.LightPink                      '背景色
-        CntFP.mcntFPcolFColor(3) = Color.Red                            '前景色
+        CntFP.mcntFPintF_FUNC(F中止) = True
+        CntFP.mcntFPstrL_NAME(F中止) = "F3"                                 'ラベル名
+        CntFP.mcntFPstrB_NAME(F中止) = "中止"                               'ボタン名
+        CntFP.mcntFPcolBColor(F中止) = Color.LightPink                      '背景色
+        CntFP.mcntFPcolFColor(F中止) = Color.Red                            '前景色
         'F12  実行
         CntFP.mcntFPintF_FUNC(F実行) = True
         CntFP.mcntFPstrL_NAME(F実行) = "F12"                            'ラベル名
@@ -52,8 +52,8 @@ Public Class FrmH1003KT_設定
         CntFP.mcntFPcolFColor(F実行) = Color.DarkGreen                  '前景色
 
         ' Records which keys were enabled at startup; this loop leaves Fkey(0) unset.
-        For lngIndex As Integer = 1 To 24
-            Fkey(lngIndex) = CntFP.mcntFPintF_FUNC(lngIndex)            '起動時の初期設定を記録
+        For intIndex As Integer = 1 To 24
+            Fkey(intIndex) = CntFP.mcntFPintF_FUNC(intIndex)            '起動時の初期設定を記録
         Next
         'ファンクション項目設定後に呼ぶ
         CntFP.cntsubFP_Disp(1)                                          'ファンクション項目設定
@@ -68,7 +68,7 @@ Public Class FrmH1003KT_設定
 #Region "ファンクションキーの処理"
     Private Sub FrmH1003KT_設定_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'ファンクションキー判定
-        If e.KeyCode >= 112 And e.KeyCode <= 123 Then
+        If e.KeyCode >= Keys.F1 And e.KeyCode <= Keys.F12 Then
             ' Key codes 112-123 are F1-F12; subtracting 111 gives panel key numbers 1-12.
             CntFP.cntFkey_Down_Chk(e.KeyCode - 111)
         End If

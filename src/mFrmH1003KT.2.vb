@@ -86,7 +86,6 @@ Partial Public Class mFrmH1003KT
     ''' this form opens the database itself.
     ''' </summary>
     Private Sub mFrmH1003KT_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim pkey(0) As DataColumn
         '-----------------------VER START -------------------------------
         gstrVER = "Ver " & Me.ProductVersion
 
@@ -169,7 +168,7 @@ Partial Public Class mFrmH1003KT
         gintIni端末 = gobjCommDB.Xml初期設定.Xml端末
         gstrIni端末名称 = gobjCommDB.Xml初期設定.Xml端末名称
         glngIni担当者 = gobjCommDB.Xml初期設定.Xml担当者
-        gintInt複数起動 = gobjCommDB.Xml初期設定.Xml複数起動
+        gintIni複数起動 = gobjCommDB.Xml初期設定.Xml複数起動
         gstrIniオラクル = gobjCommDB.Xml初期設定.Xmlオラクル
         gstrIniCSV_READ_PATH = gobjCommDB.Xml初期設定.XmlCSV_READ_PATH
         gstrIniCSV_READ_PATHLast = gobjCommDB.Xml初期設定.XmlCSV_READ_PATHLast

@@ -34,7 +34,7 @@ Partial Public Class mFrmH1003KT
     Private mdecRec_Cnt_M As Decimal = 0
     Private mdecRec_Cnt_T As Decimal = 0   '総計用
 
-    Private Sub FrmH1003KT_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+    Private Sub mFrmH1003KT_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         gcntTextBox(1) = txt郵便番号F
         gcntTextBox(2) = txt郵便番号T
         gcntTextBox(3) = txt加入店舗F
@@ -377,7 +377,7 @@ Partial Public Class mFrmH1003KT
     ''' This pulls the selection back when the chosen tab is excluded by gint処理. In mode 3 either
     ''' tab may stay selected.
     ''' </summary>
-    Private Sub Tab選択Selected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles Tab選択.Selected
+    Private Sub Tab選択_Selected(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlEventArgs) Handles Tab選択.Selected
 
         Select Case Tab選択.SelectedIndex
             Case 0 'gint処理 = 1 Or gint処理 = 3
@@ -403,7 +403,6 @@ Partial Public Class mFrmH1003KT
 
         'サイズを取得
         Dim r As Rectangle = e.Bounds
-        r = New Rectangle(r.X, e.Bounds.Y, e.Bounds.Width, e.Bounds.Height)
 
         ' TabControlのTextの位置を中央に設定
         sf.Alignment = StringAlignment.Center
@@ -433,9 +432,9 @@ Partial Public Class mFrmH1003KT
         e.Graphics.DrawString(tabName, e.Font, b, r, sf)
     End Sub
 
-    Private Sub FrmH1003KT_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub mFrmH1003KT_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
 
-        Dim lngCONTROL_INDEX As Integer
+        Dim intCONTROL_INDEX As Integer
 
         ' Holding Shift calls cntsubFP_Disp(2), and releasing it in KeyUp returns to
         ' cntsubFP_Disp(1).
@@ -443,7 +442,7 @@ Partial Public Class mFrmH1003KT
 
             CntFP.cntsubFP_Disp(2)
 
-        ElseIf e.KeyCode >= 112 And e.KeyCode <= 135 Then
+        ElseIf e.KeyCode >= Keys.F1 And e.KeyCode <= Keys.F24 Then
 
             CntFP.Focus()
             CntFP.cntFkey_Down_Chk(e.KeyCode - 111)
@@ -452,9 +451,9 @@ Partial Public Class mFrmH1003KT
 
             ' Same pairing as in subTextBox_GotFocus. The active control's Tag must be numeric,
             ' and the Home key only acts for items whose mintHome is above 0.
-            lngCONTROL_INDEX = CInt((CLng(Me.ActiveControl.Tag) + 1) \ 2)
-            If gudt項目Data(lngCONTROL_INDEX).mintHome > 0 Then
-                Call subHome_Key_Down(lngCONTROL_INDEX)
+            intCONTROL_INDEX = CInt((CLng(Me.ActiveControl.Tag) + 1) \ 2)
+            If gudt項目Data(intCONTROL_INDEX).mintHome > 0 Then
+                Call subHome_Key_Down(intCONTROL_INDEX)
             End If
 
         ElseIf e.KeyCode = Keys.Up Then
@@ -476,7 +475,7 @@ Partial Public Class mFrmH1003KT
         End If
     End Sub
 
-    Private Sub FrmH1003KT_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
+    Private Sub mFrmH1003KT_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
 
         If e.KeyCode = Keys.ShiftKey Then
 
@@ -487,7 +486,7 @@ Partial Public Class mFrmH1003KT
         e.Handled = True
     End Sub
 
-    Private Sub TabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Tab選択.SelectedIndexChanged
+    Private Sub Tab選択_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Tab選択.SelectedIndexChanged
 
     End Sub
 
@@ -495,11 +494,11 @@ Partial Public Class mFrmH1003KT
 
     End Sub
 
-    Private Sub WelvolorTextBox1_TextChanged(sender As Object, e As EventArgs) Handles txt売上メーカーT.TextChanged
+    Private Sub txt売上メーカーT_TextChanged(sender As Object, e As EventArgs) Handles txt売上メーカーT.TextChanged
 
     End Sub
 
-    Private Sub Label3_Click(sender As Object, e As EventArgs) Handles lbl売上PS.Click
+    Private Sub lbl売上PS_Click(sender As Object, e As EventArgs) Handles lbl売上PS.Click
 
     End Sub
 
@@ -568,7 +567,7 @@ Partial Public Class mFrmH1003KT
         Dim intMax As Integer
         Dim intLoopCnt As Integer
 
-        Dim drwKMF20 As DataRow
+        Dim drwKMF As DataRow
 
         intMax = gdtbKMF.Rows.Count
         With gFrm顧客抽出一覧
@@ -579,8 +578,8 @@ Partial Public Class mFrmH1003KT
             .mintKMF_Max = intMax
 
             For intLoopCnt = 0 To intMax - 1
-                drwKMF20 = gdtbKMF.Rows(intLoopCnt)
-                .mlngKMF(intLoopCnt) = CLng(drwKMF20("CD"))
+                drwKMF = gdtbKMF.Rows(intLoopCnt)
+                .mlngKMF(intLoopCnt) = CLng(drwKMF("CD"))
             Next intLoopCnt
 
         End With
@@ -589,7 +588,6 @@ Partial Public Class mFrmH1003KT
     Private Sub Sub前回抽出取消()
 
         Dim intLoopCnt As Integer
-        Dim intMax As Integer
         Dim intNEW As Integer
 
         Dim drwNEW As DataRow
@@ -597,7 +595,6 @@ Partial Public Class mFrmH1003KT
         gFkey(6) = False
         Call subFkey_Function()
 
-        intMax = gdtbKMF.Rows.Count
         ' Rows are walked from the end so that RemoveAt does not shift the rows still to be
         ' visited.
         For intLoopCnt = gdtbKMF.Rows.Count - 1 To 0 Step -1

@@ -307,7 +307,7 @@ Partial Public Class mFrmH1003KT
         Dim strSQL_GCNT As String
         Dim strSQL_WHERE As String
         Dim strSQL_HAVING As String
-        Dim strSQL_ORDER As String
+        Dim strSQL_GROUP As String
         Dim strSQL_Z As String
 
         strSQL = " SELECT NVL(A.CD , 0 ) CD FROM KMF A ,"
@@ -315,8 +315,7 @@ Partial Public Class mFrmH1003KT
         strSQL_GCNT = ""
         strSQL_WHERE = ""
 
-        ' Despite its name, this variable holds the GROUP BY clause.
-        strSQL_ORDER = " GROUP BY KYAKU "
+        strSQL_GROUP = " GROUP BY KYAKU "
         strSQL_HAVING = ""
 
         strSQL_GCNT = ""
@@ -344,7 +343,7 @@ Partial Public Class mFrmH1003KT
         ' The order of these pieces is fixed. The WHERE fragments begin with "AND" and extend the
         ' inner WHERE. GROUP BY must follow them and come before the HAVING text. strSQL_Z closes
         ' the subquery as Z and joins it to KMF on A.CD = Z.ZCD.
-        Fnc売上_MakeSQL = strSQL & strSQL_GCNT & strSQL_WHERE & strSQL_ORDER & strSQL_HAVING & strSQL_Z
+        Fnc売上_MakeSQL = strSQL & strSQL_GCNT & strSQL_WHERE & strSQL_GROUP & strSQL_HAVING & strSQL_Z
 
     End Function
 

@@ -134,13 +134,13 @@ Partial Public Class mFrmH1003KT
 
     Private Function Fncメーカー選択_Set() As String
 
-        Dim strSqlSyouhin As String
+        Dim strSqlMaker As String
         Dim intloopcnt As Integer
 
 
         ' Same pattern as the department list. The 9999999999 entry keeps IN ( ) from being empty
         ' when no maker is selected.
-        strSqlSyouhin = " AND Y.MAKER IN ( 9999999999  "
+        strSqlMaker = " AND Y.MAKER IN ( 9999999999  "
 
         With gFrmメーカー選択
 
@@ -148,7 +148,7 @@ Partial Public Class mFrmH1003KT
 
                 If .mudtmaker_SET(intloopcnt).blnSEL = True Then
 
-                    strSqlSyouhin = strSqlSyouhin & " , " & Format(.mudtmaker_SET(intloopcnt).intCd, "#0")
+                    strSqlMaker = strSqlMaker & " , " & Format(.mudtmaker_SET(intloopcnt).intCd, "#0")
 
                 End If
 
@@ -157,9 +157,9 @@ Partial Public Class mFrmH1003KT
         End With
 
 
-        strSqlSyouhin = strSqlSyouhin & ")"
+        strSqlMaker = strSqlMaker & ")"
 
-        Return strSqlSyouhin
+        Return strSqlMaker
 
     End Function
 
@@ -810,7 +810,7 @@ Cancel_txt売上品番T_Validating:
     End Function
 
     Private Sub txt売上商品F_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt売上商品F.LostFocus
-        Dim lngSyohn_Renamed As Long
+        Dim lngSyohn As Long
 
         gblnERR_On = False
         gconCONTROL = Me.ActiveControl
@@ -828,8 +828,8 @@ Cancel_txt売上品番T_Validating:
         '====================================
         'キャプションを表示
         '商品名称を表示
-        lngSyohn_Renamed = CLng(txt売上商品F.Text)
-        lbl売上商品F.Text = fncSYOHN_Nm_Get(lngSyohn_Renamed)
+        lngSyohn = CLng(txt売上商品F.Text)
+        lbl売上商品F.Text = fncSYOHN_Nm_Get(lngSyohn)
 
 Cancel_txt売上商品F_Validating:
         'ファンクションキーの設定

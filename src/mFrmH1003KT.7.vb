@@ -19,17 +19,17 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt売上属性F.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt売上属性F, TextBox).Text = Nothing Then
+            If txt売上属性F.Text = Nothing Then
                 ' An empty field gets item 36's from-default, with no separators. gblnERR_On marks
                 ' that a default was supplied.
-                CType(txt売上属性F, TextBox).Text = Format(gudt項目Data(36).mlngInitFrom, "0")
+                txt売上属性F.Text = Format(gudt項目Data(36).mlngInitFrom, "0")
                 gblnERR_On = True
             End If
             ' Reparsing through Integer normalises the text; for example, "007" is shown again as
             ' "7". CInt raises an exception for text that is not numeric or exceeds the Int32
             ' range.
-            Dim txtWork As Integer = CInt(CType(txt売上属性F, TextBox).Text)
-            CType(txt売上属性F, TextBox).Text = Format(txtWork, "0")
+            Dim intWork As Integer = CInt(txt売上属性F.Text)
+            txt売上属性F.Text = Format(intWork, "0")
         End If
         ' Cleared here because the attribute field has no copy-to-To step, so a pending copy
         ' request must not leak into another field.
@@ -53,18 +53,18 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt売上属性T.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt売上属性T, TextBox).Text = Nothing Then
-                CType(txt売上属性T, TextBox).Text = Format(gudt項目Data(36).mlngInitTo, "0")
+            If txt売上属性T.Text = Nothing Then
+                txt売上属性T.Text = Format(gudt項目Data(36).mlngInitTo, "0")
                 ' After a default fill, focus is kept on To so the user sees the supplied value.
-                CType(txt売上属性T, TextBox).Focus()
+                txt売上属性T.Focus()
                 gblnERR_On = True
             End If
-            Dim txtWork As Integer = CInt(CType(txt売上属性T, TextBox).Text)
-            CType(txt売上属性T, TextBox).Text = Format(txtWork, "0")
+            Dim intWork As Integer = CInt(txt売上属性T.Text)
+            txt売上属性T.Text = Format(intWork, "0")
 
             ' Runs after both sides are normalised. The From is reparsed as it stands, and a From
             ' above To shows message 16/16 in panel slot 5 and returns focus to To.
-            If CInt(CType(txt売上属性F, TextBox).Text) > CInt(CType(txt売上属性T, TextBox).Text) Then
+            If CInt(txt売上属性F.Text) > CInt(txt売上属性T.Text) Then
                 objCommDB = gobjCommDB
                 ' The panel text is replaced only when the message lookup succeeds. Otherwise the
                 ' previous mcntFPstrMsg is shown again.
@@ -72,7 +72,7 @@ Partial Public Class mFrmH1003KT
                     CntFP.mcntFPstrMsg = objCommDB.mstrMsg_1
                 End If
                 CntFP.cntsubFP_Disp(5)
-                CType(txt売上属性T, TextBox).Focus()
+                txt売上属性T.Focus()
                 gblnERR_On = True
                 ' This only drops the local reference. gobjCommDB itself stays set for the other
                 ' handlers.
@@ -104,21 +104,21 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt売上店舗F.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt売上店舗F, TextBox).Text = Nothing Then
+            If txt売上店舗F.Text = Nothing Then
                 ' Store defaults are written with CStr, so they carry no separators and CInt can
                 ' read them back below.
-                CType(txt売上店舗F, TextBox).Text = CStr(gudt項目Data(24).mlngInitFrom)
+                txt売上店舗F.Text = CStr(gudt項目Data(24).mlngInitFrom)
                 gblnERR_On = True
             End If
 
-            Dim txtWork As Integer = CInt(CType(txt売上店舗F, TextBox).Text)
-            lbl売上店舗F.Text = fncTenpo_Nm_Get(txtWork)
+            Dim intWork As Integer = CInt(txt売上店舗F.Text)
+            lbl売上店舗F.Text = fncTenpo_Nm_Get(intWork)
 
             ' gblnFromTo was set by Enter in KeyDown, so the copy happens only when the field is
             ' left by Enter. The flag is cleared at the end of this handler, so each Enter copies
             ' once.
             If gblnFromTo Then
-                CType(txt売上店舗T, TextBox).Text = CType(txt売上店舗F, TextBox).Text
+                txt売上店舗T.Text = txt売上店舗F.Text
                 lbl売上店舗T.Text = lbl売上店舗F.Text
             End If
         End If
@@ -146,25 +146,25 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt売上店舗T.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt売上店舗T, TextBox).Text = Nothing Then
-                CType(txt売上店舗T, TextBox).Text = CStr(gudt項目Data(24).mlngInitTo)
-                CType(txt売上店舗T, TextBox).Focus()
+            If txt売上店舗T.Text = Nothing Then
+                txt売上店舗T.Text = CStr(gudt項目Data(24).mlngInitTo)
+                txt売上店舗T.Focus()
                 gblnERR_On = True
             End If
             ' The store To is compared without reformatting. Its name label is refreshed only when
             ' the range is valid.
-            If CInt(CType(txt売上店舗F, TextBox).Text) > CInt(CType(txt売上店舗T, TextBox).Text) Then
+            If CInt(txt売上店舗F.Text) > CInt(txt売上店舗T.Text) Then
                 objCommDB = gobjCommDB
                 If objCommDB.FncGET_MSG(16, 16) Then
                     CntFP.mcntFPstrMsg = objCommDB.mstrMsg_1
                 End If
                 CntFP.cntsubFP_Disp(5)
-                CType(txt売上店舗T, TextBox).Focus()
+                txt売上店舗T.Focus()
                 gblnERR_On = True
                 objCommDB = Nothing
             Else
 
-                tenpo_cd = CInt(CType(txt売上店舗T, TextBox).Text)
+                tenpo_cd = CInt(txt売上店舗T.Text)
                 lbl売上店舗T.Text = fncTenpo_Nm_Get(tenpo_cd)
 
                 ' An empty message redisplayed in slot 5 clears any range error left from an
@@ -187,10 +187,10 @@ Partial Public Class mFrmH1003KT
         ' Val("12x") is 12, so that does.
         If gudt項目Data(24).mintCopyFlag = 1 Then
             If e.KeyCode = Keys.Enter Then
-                If CType(txt売上店舗F, TextBox).Text = Nothing Then
+                If txt売上店舗F.Text = Nothing Then
                     Exit Sub
                 End If
-                If Val(CType(txt売上店舗F, TextBox).Text) <> Nothing Then
+                If Val(txt売上店舗F.Text) <> Nothing Then
                     gblnFromTo = True
                 End If
             End If
@@ -227,7 +227,7 @@ Partial Public Class mFrmH1003KT
         Call cbo売上店舗F.Refresh()
         ' After the From list closes, focus moves to the store To text rather than back to the
         ' combo.
-        Call CType(txt売上店舗T, Control).Focus()
+        Call txt売上店舗T.Focus()
 
     End Sub
 
@@ -247,7 +247,7 @@ Partial Public Class mFrmH1003KT
 
         Call cbo売上店舗T.SetBounds(gudt項目Data(24).mintPosX + 445, gudt項目Data(24).mintPosY, 20, 20)
         Call cbo売上店舗T.Refresh()
-        Call CType(txt売上店舗T, Control).Focus()
+        Call txt売上店舗T.Focus()
 
         ' Focus goes to the To text first, so SelectNextControl moves forward from it in tab
         ' order, wrapping at the end. Leaving the To text then runs its LostFocus range check.
@@ -265,7 +265,7 @@ Partial Public Class mFrmH1003KT
         myRow = gdtbTenpo.Rows(cbo売上店舗F.SelectedIndex)
 
         '選択された名称を対応するコントロールに返す（0:開始テキストに返す、others:終了テキストに返す)
-        CType(txt売上店舗F, TextBox).Text = Format(CInt(myRow("CD")), "####0")
+        txt売上店舗F.Text = Format(CInt(myRow("CD")), "####0")
 
         ' "####0" gives the code without padding or separators. For example, 42 is shown as "42",
         ' and the same code feeds the name lookup.
@@ -275,7 +275,7 @@ Partial Public Class mFrmH1003KT
         If gudt項目Data(24).mintCopyFlag = 1 Then
             ' With copy flag 1, a From picked from the list also fills To, so a single-store range
             ' needs one pick.
-            CType(txt売上店舗T, TextBox).Text = CType(txt売上店舗F, TextBox).Text
+            txt売上店舗T.Text = txt売上店舗F.Text
             lbl売上店舗T.Text = lbl売上店舗F.Text
         End If
 
@@ -289,7 +289,7 @@ Partial Public Class mFrmH1003KT
         myRow = gdtbTenpo.Rows(cbo売上店舗T.SelectedIndex)
 
         '選択された名称を対応するコントロールに返す（0:開始テキストに返す、others:終了テキストに返す)
-        CType(txt売上店舗T, TextBox).Text = Format(CInt(myRow("CD")), "####0")
+        txt売上店舗T.Text = Format(CInt(myRow("CD")), "####0")
 
         lbl売上店舗T.Text = fncTenpo_Nm_Get(CInt(myRow("CD")))
     End Sub
@@ -312,15 +312,15 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt売上日付F.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt売上日付F, TextBox).Text = Nothing Then
+            If txt売上日付F.Text = Nothing Then
                 ' The date From is kept exactly as entered or defaulted. Only the slashes are
                 ' removed later, when the To side compares.
-                CType(txt売上日付F, TextBox).Text = CStr(gudt項目Data(23).mlngInitFrom)
+                txt売上日付F.Text = CStr(gudt項目Data(23).mlngInitFrom)
                 gblnERR_On = True
             End If
 
             If gblnFromTo Then
-                CType(txt売上日付T, TextBox).Text = CType(txt売上日付F, TextBox).Text
+                txt売上日付T.Text = txt売上日付F.Text
             End If
         End If
         gblnFromTo = False
@@ -347,21 +347,21 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt売上日付T.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt売上日付T, TextBox).Text = Nothing Then
-                CType(txt売上日付T, TextBox).Text = CStr(gudt項目Data(23).mlngInitTo)
-                CType(txt売上日付T, TextBox).Focus()
+            If txt売上日付T.Text = Nothing Then
+                txt売上日付T.Text = CStr(gudt項目Data(23).mlngInitTo)
+                txt売上日付T.Focus()
                 gblnERR_On = True
             End If
             ' Both dates lose their slashes and are compared as integers. Numeric order matches
             ' date order only while the text is a fixed-width year, month, day sequence, so a
             ' padded "yyyy/mm/dd" becomes an eight-digit number.
-            If CInt(Replace(CType(txt売上日付F, TextBox).Text, "/", "")) > CInt(Replace(CType(txt売上日付T, TextBox).Text, "/", "")) Then
+            If CInt(Replace(txt売上日付F.Text, "/", "")) > CInt(Replace(txt売上日付T.Text, "/", "")) Then
                 objCommDB = gobjCommDB
                 If objCommDB.FncGET_MSG(16, 16) Then
                     CntFP.mcntFPstrMsg = objCommDB.mstrMsg_1
                 End If
                 CntFP.cntsubFP_Disp(5)
-                CType(txt売上日付T, TextBox).Focus()
+                txt売上日付T.Focus()
                 gblnERR_On = True
                 objCommDB = Nothing
             Else
@@ -381,10 +381,10 @@ Partial Public Class mFrmH1003KT
 
         If gudt項目Data(23).mintCopyFlag = 1 Then
             If e.KeyCode = Keys.Enter Then
-                If CType(txt売上日付F, TextBox).Text = Nothing Then
+                If txt売上日付F.Text = Nothing Then
                     Exit Sub
                 End If
-                If Val(CType(txt売上日付F, TextBox).Text) <> Nothing Then
+                If Val(txt売上日付F.Text) <> Nothing Then
                     gblnFromTo = True
                 End If
             End If
@@ -465,17 +465,17 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt売上部門F.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt売上部門F, TextBox).Text = Nothing Then
-                CType(txt売上部門F, TextBox).Text = CStr(gudt項目Data(25).mlngInitFrom)
+            If txt売上部門F.Text = Nothing Then
+                txt売上部門F.Text = CStr(gudt項目Data(25).mlngInitFrom)
                 gblnERR_On = True
             End If
 
-            Dim txtWork As Integer = CInt(CType(txt売上部門F, TextBox).Text)
+            Dim intWork As Integer = CInt(txt売上部門F.Text)
             ' A code not found in gdtbBumon leaves the name label empty; the code itself is kept.
-            lbl売上部門F.Text = fncBUMON_Nm_Get(txtWork)
+            lbl売上部門F.Text = fncBUMON_Nm_Get(intWork)
 
             If gblnFromTo Then
-                CType(txt売上部門T, TextBox).Text = CType(txt売上部門F, TextBox).Text
+                txt売上部門T.Text = txt売上部門F.Text
                 lbl売上部門T.Text = lbl売上部門F.Text
             End If
         End If
@@ -503,24 +503,24 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt売上部門T.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt売上部門T, TextBox).Text = Nothing Then
-                CType(txt売上部門T, TextBox).Text = CStr(gudt項目Data(25).mlngInitTo)
-                CType(txt売上部門T, TextBox).Focus()
+            If txt売上部門T.Text = Nothing Then
+                txt売上部門T.Text = CStr(gudt項目Data(25).mlngInitTo)
+                txt売上部門T.Focus()
                 gblnERR_On = True
             End If
-            If CInt(CType(txt売上部門F, TextBox).Text) > CInt(CType(txt売上部門T, TextBox).Text) Then
+            If CInt(txt売上部門F.Text) > CInt(txt売上部門T.Text) Then
                 objCommDB = gobjCommDB
                 If objCommDB.FncGET_MSG(16, 16) Then
                     CntFP.mcntFPstrMsg = objCommDB.mstrMsg_1
                 End If
                 CntFP.cntsubFP_Disp(5)
-                CType(txt売上部門T, TextBox).Focus()
+                txt売上部門T.Focus()
                 gblnERR_On = True
                 objCommDB = Nothing
             Else
 
                 ' The department To name is looked up only after the range check passes.
-                bumon_cd = CInt(CType(txt売上部門T, TextBox).Text)
+                bumon_cd = CInt(txt売上部門T.Text)
                 lbl売上部門T.Text = fncBUMON_Nm_Get(bumon_cd)
 
                 CntFP.mcntFPstrMsg = ""
@@ -538,10 +538,10 @@ Partial Public Class mFrmH1003KT
 
         If gudt項目Data(25).mintCopyFlag = 1 Then
             If e.KeyCode = Keys.Enter Then
-                If CType(txt売上部門F, TextBox).Text = Nothing Then
+                If txt売上部門F.Text = Nothing Then
                     Exit Sub
                 End If
-                If Val(CType(txt売上部門F, TextBox).Text) <> Nothing Then
+                If Val(txt売上部門F.Text) <> Nothing Then
                     gblnFromTo = True
                 End If
             End If
@@ -574,7 +574,7 @@ Partial Public Class mFrmH1003KT
                                         gudt項目Data(25).mintPosY, _
                                                     20, 20)
         Call cbo売上部門F.Refresh()
-        Call CType(txt売上部門T, Control).Focus()
+        Call txt売上部門T.Focus()
 
     End Sub
 
@@ -592,7 +592,7 @@ Partial Public Class mFrmH1003KT
 
         Call cbo売上部門T.SetBounds(gudt項目Data(25).mintPosX + 445, gudt項目Data(25).mintPosY, 20, 20)
         Call cbo売上部門T.Refresh()
-        Call CType(txt売上部門T, Control).Focus()
+        Call txt売上部門T.Focus()
 
         Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
 
@@ -608,13 +608,13 @@ Partial Public Class mFrmH1003KT
         myRow = gdtbBumon.Rows(cbo売上部門F.SelectedIndex)
 
         '選択された名称を対応するコントロールに返す（0:開始テキストに返す、others:終了テキストに返す)
-        CType(txt売上部門F, TextBox).Text = Format(CInt(myRow("CD")), "####0")
+        txt売上部門F.Text = Format(CInt(myRow("CD")), "####0")
 
         lbl売上部門F.Text = fncBUMON_Nm_Get(CInt(myRow("CD")))
 
         'コピーフラグが１の場合
         If gudt項目Data(25).mintCopyFlag = 1 Then
-            CType(txt売上部門T, TextBox).Text = CType(txt売上部門F, TextBox).Text
+            txt売上部門T.Text = txt売上部門F.Text
             lbl売上部門T.Text = lbl売上部門F.Text
         End If
 
@@ -628,7 +628,7 @@ Partial Public Class mFrmH1003KT
         myRow = gdtbBumon.Rows(cbo売上部門T.SelectedIndex)
 
         '選択された名称を対応するコントロールに返す（0:開始テキストに返す、others:終了テキストに返す)
-        CType(txt売上部門T, TextBox).Text = Format(CInt(myRow("CD")), "####0")
+        txt売上部門T.Text = Format(CInt(myRow("CD")), "####0")
 
         lbl売上部門T.Text = fncBUMON_Nm_Get(CInt(myRow("CD")))
     End Sub
@@ -645,15 +645,15 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt売上金額F.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt売上金額F, TextBox).Text = Nothing Then
+            If txt売上金額F.Text = Nothing Then
                 ' Amounts are shown with thousands separators; 1234567 becomes "1,234,567". The
                 ' comparison on the To side reparses the formatted text.
-                CType(txt売上金額F, TextBox).Text = Format(gudt項目Data(27).mlngInitFrom, "#,##0")
+                txt売上金額F.Text = Format(gudt項目Data(27).mlngInitFrom, "#,##0")
                 gblnERR_On = True
             End If
             ' Amounts are held as Integer, so their range is the Int32 range, up to 2,147,483,647.
-            Dim txtWork As Integer = CInt(CType(txt売上金額F, TextBox).Text)
-            CType(txt売上金額F, TextBox).Text = Format(txtWork, "#,##0")
+            Dim intWork As Integer = CInt(txt売上金額F.Text)
+            txt売上金額F.Text = Format(intWork, "#,##0")
         End If
         gblnFromTo = False
         gblnChk_Cancel = txt売上金額F.NnsErrValue
@@ -672,23 +672,23 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt売上金額T.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt売上金額T, TextBox).Text = Nothing Then
-                CType(txt売上金額T, TextBox).Text = Format(gudt項目Data(27).mlngInitTo, "#,##0")
-                CType(txt売上金額T, TextBox).Focus()
+            If txt売上金額T.Text = Nothing Then
+                txt売上金額T.Text = Format(gudt項目Data(27).mlngInitTo, "#,##0")
+                txt売上金額T.Focus()
                 gblnERR_On = True
             End If
             ' The To amount is reformatted before the comparison below, so both sides are read
             ' from separator-formatted text.
-            Dim txtWork As Integer = CInt(CType(txt売上金額T, TextBox).Text)
-            CType(txt売上金額T, TextBox).Text = Format(txtWork, "#,##0")
+            Dim intWork As Integer = CInt(txt売上金額T.Text)
+            txt売上金額T.Text = Format(intWork, "#,##0")
 
-            If CInt(CType(txt売上金額F, TextBox).Text) > CInt(CType(txt売上金額T, TextBox).Text) Then
+            If CInt(txt売上金額F.Text) > CInt(txt売上金額T.Text) Then
                 objCommDB = gobjCommDB
                 If objCommDB.FncGET_MSG(16, 16) Then
                     CntFP.mcntFPstrMsg = objCommDB.mstrMsg_1
                 End If
                 CntFP.cntsubFP_Disp(5)
-                CType(txt売上金額T, TextBox).Focus()
+                txt売上金額T.Focus()
                 gblnERR_On = True
                 objCommDB = Nothing
             End If
@@ -715,13 +715,13 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt有効日付F.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt有効日付F, TextBox).Text = Nothing Then
-                CType(txt有効日付F, TextBox).Text = CStr(gudt項目Data(29).mlngInitFrom)
+            If txt有効日付F.Text = Nothing Then
+                txt有効日付F.Text = CStr(gudt項目Data(29).mlngInitFrom)
                 gblnERR_On = True
             End If
 
             If gblnFromTo Then
-                CType(txt有効日付T, TextBox).Text = CType(txt有効日付F, TextBox).Text
+                txt有効日付T.Text = txt有効日付F.Text
             End If
         End If
         gblnFromTo = False
@@ -747,20 +747,20 @@ Partial Public Class mFrmH1003KT
         If gblnChk_Cancel Or txt有効日付T.NnsErrValue Then
         Else
             'ヌルチェック
-            If CType(txt有効日付T, TextBox).Text = Nothing Then
-                CType(txt有効日付T, TextBox).Text = CStr(gudt項目Data(29).mlngInitTo)
-                CType(txt有効日付T, TextBox).Focus()
+            If txt有効日付T.Text = Nothing Then
+                txt有効日付T.Text = CStr(gudt項目Data(29).mlngInitTo)
+                txt有効日付T.Focus()
                 gblnERR_On = True
             End If
             ' Same slash-stripping integer comparison as the sale date, so validity dates must
             ' keep a fixed-width year, month, day layout.
-            If CInt(Replace(CType(txt有効日付F, TextBox).Text, "/", "")) > CInt(Replace(CType(txt有効日付T, TextBox).Text, "/", "")) Then
+            If CInt(Replace(txt有効日付F.Text, "/", "")) > CInt(Replace(txt有効日付T.Text, "/", "")) Then
                 objCommDB = gobjCommDB
                 If objCommDB.FncGET_MSG(16, 16) Then
                     CntFP.mcntFPstrMsg = objCommDB.mstrMsg_1
                 End If
                 CntFP.cntsubFP_Disp(5)
-                CType(txt有効日付T, TextBox).Focus()
+                txt有効日付T.Focus()
                 gblnERR_On = True
                 objCommDB = Nothing
             Else
@@ -780,10 +780,10 @@ Partial Public Class mFrmH1003KT
 
         If gudt項目Data(29).mintCopyFlag = 1 Then
             If e.KeyCode = Keys.Enter Then
-                If CType(txt有効日付F, TextBox).Text = Nothing Then
+                If txt有効日付F.Text = Nothing Then
                     Exit Sub
                 End If
-                If Val(CType(txt有効日付F, TextBox).Text) <> Nothing Then
+                If Val(txt有効日付F.Text) <> Nothing Then
                     gblnFromTo = True
                 End If
             End If

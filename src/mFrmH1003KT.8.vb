@@ -84,7 +84,7 @@ Partial Public Class mFrmH1003KT
     End Function
 
 #Region "発行店"
-    Private Sub txt発行店舗F_DoubleClick(sender As Object, e As EventArgs) Handles txt発行店舗.DoubleClick
+    Private Sub txt発行店舗_DoubleClick(sender As Object, e As EventArgs) Handles txt発行店舗.DoubleClick
 
         subタグ処理()
 
@@ -92,7 +92,7 @@ Partial Public Class mFrmH1003KT
 
     Private Sub txt発行店舗_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txt発行店舗.LostFocus
 
-        Dim intSYOHN As Integer
+        Dim intTENPO As Integer
 
         gblnERR_On = False
 
@@ -106,9 +106,9 @@ Partial Public Class mFrmH1003KT
                 gblnERR_On = True
             End If
 
-            intSYOHN = CInt(txt発行店舗.Text)
+            intTENPO = CInt(txt発行店舗.Text)
 
-            lbl発行店舗名.Text = fncHTenpo_Nm_Get(intSYOHN)
+            lbl発行店舗名.Text = fncHTenpo_Nm_Get(intTENPO)
 
             Sub発行店舗_Check()
 
@@ -204,14 +204,12 @@ Partial Public Class mFrmH1003KT
     Public Function Fnc顧客_MakeSQL() As String
 
         Dim strSQL As String
-        Dim strSUB As String
         Dim blnTENPO As Boolean
         Dim intTENPO As Integer
 
         Fnc顧客_MakeSQL = Nothing
 
         strSQL = Nothing
-        strSUB = Nothing
         blnTENPO = False
         intTENPO = 0
 

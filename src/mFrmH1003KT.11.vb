@@ -4,15 +4,11 @@ Partial Public Class mFrmH1003KT
     'CSV出力（シート集計用）
     Private Function fncCSV_Write_Item() As Boolean
 
-        Dim r As Boolean
         Dim sWork As String = Nothing
-        Dim JIKU As Integer = gdtbSelectKMF.Columns.Count
 
         Dim drWork As DataRow       '項目名取得用
         Dim ru_cnt As Integer = 0   '更新件数用件数
         Dim intRetuCnt As Integer
-        Dim arrField(0) As Object
-        Dim arrValue(0) As Object
         Dim TENPO As String
 
         '全行を対象

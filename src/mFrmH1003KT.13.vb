@@ -17,15 +17,12 @@ Partial Public Class mFrmH1003KT
 
         Dim dtmWkDate As DateTime
         Dim strWkDate As String
-        Dim intYear As Integer
 
         dtmWkDate = dtmDate.AddMonths(intMonth)
 
         strWkDate = Replace(dtmWkDate, "/", "")
 
-        intYear = Mid(strWkDate, 5, 2)
-
-        Return intYear
+        Return Mid(strWkDate, 5, 2)
 
     End Function
 #End Region
@@ -370,10 +367,7 @@ Partial Public Class mFrmH1003KT
         Dim dr As DataRow
         Dim drNew As DataRow
         Dim intCnt As Integer
-        Dim lngCCDExist As Boolean
-        Dim strwk As String
-
-        strwk = ""
+        Dim blnCCDExist As Boolean
 
         CntFP.mcntFPstrMsg = ""
 
@@ -425,7 +419,7 @@ Partial Public Class mFrmH1003KT
                         ' When the list carries CCD, each selected row is looked up by CCD to get
                         ' its CD, and rows whose lookup fails are left out of gdtbKMF. Otherwise
                         ' CD is read straight from the list.
-                        lngCCDExist = (.dtbOutTable.Columns.Contains("CCD") = True)
+                        blnCCDExist = (.dtbOutTable.Columns.Contains("CCD") = True)
                         ' The list's selection replaces the extracted set rather than adding to
                         ' it, and the label then shows the new count.
                         gdtbKMF.Clear()
@@ -433,7 +427,7 @@ Partial Public Class mFrmH1003KT
                             dr = .dtbOutTable.Rows(intCnt)
                             If CBool(dr("SEL")) = True Then
 
-                                If lngCCDExist Then
+                                If blnCCDExist Then
                                     gobjKmf.mintKaisya = gintIni会社
                                     gobjKmf.sub顧客_Clear_All()
                                     gobjKmf.mudtKMF(0).mintKAISYA = gintIni会社

@@ -1346,7 +1346,7 @@ Partial Public Class mFrmH1003KT
                         ' Runs only for mintFlag 10 or 11, so it never runs together with the
                         ' flag-1 block above. For those flags, the layout lines above are skipped
                         ' and only this call runs.
-                        sub画面項目セット売上店舗_SUb()
+                        sub画面項目セット売上店舗_Sub()
 
                     End If
 
@@ -1426,7 +1426,7 @@ Partial Public Class mFrmH1003KT
 
                         ' Only for mintFlag 10 or 11, so it never runs together with the flag-1
                         ' block above.
-                        sub画面項目セット部門_SUb()
+                        sub画面項目セット部門_Sub()
 
                     End If
 
@@ -1964,7 +1964,7 @@ Partial Public Class mFrmH1003KT
 
                         ' Only for mintFlag 10 or 11, so it never runs together with the flag-1
                         ' block above.
-                        sub画面項目セットメーカー_SUb()
+                        sub画面項目セットメーカー_Sub()
 
                     End If
 

@@ -4,7 +4,7 @@ Option Explicit On
 Partial Public Class mFrmH1003KT
     Inherits System.Windows.Forms.Form
 
-    Private Sub sub画面項目セット部門_SUb()
+    Private Sub sub画面項目セット部門_Sub()
         With ModH1003KT_Main.gudt項目Data(25)
             btn売上部門.Text = .mstrName
 
@@ -41,7 +41,7 @@ Partial Public Class mFrmH1003KT
 
     End Sub
 
-    Private Sub sub画面項目セットメーカー_SUb()
+    Private Sub sub画面項目セットメーカー_Sub()
         With ModH1003KT_Main.gudt項目Data(34)
             btn売上メーカー.Text = .mstrName
 
@@ -70,7 +70,7 @@ Partial Public Class mFrmH1003KT
 
         End With
     End Sub
-    Private Sub sub画面項目セット売上店舗_SUb()
+    Private Sub sub画面項目セット売上店舗_Sub()
         With ModH1003KT_Main.gudt項目Data(24)
             btn売上店舗.Text = .mstrName
 
@@ -144,7 +144,7 @@ Partial Public Class mFrmH1003KT
                     If IsDate(Format(Val(Replace(txt入会日付F.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt入会日付F.Text, "/", "")), "0000/00/00")
                     Else
-                        .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
+                        .mclMCalender1.SelectionEnd = Format(ModH1003KT_Main.gintSTART_Date, "0000/00/00")
                     End If
                     .Text = "年月日の選択"
 
@@ -157,7 +157,7 @@ Partial Public Class mFrmH1003KT
                     If IsDate(Format(Val(Replace(txt入会日付T.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt入会日付T.Text, "/", "")), "0000/00/00")
                     Else
-                        .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
+                        .mclMCalender1.SelectionEnd = Format(ModH1003KT_Main.gintSTART_Date, "0000/00/00")
                     End If
                     .Text = "年月日の選択"
 
@@ -168,7 +168,7 @@ Partial Public Class mFrmH1003KT
                     If IsDate(Format(Val(Replace(txt集計期間F.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt集計期間F.Text, "/", "")), "0000/00/00")
                     Else
-                        .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
+                        .mclMCalender1.SelectionEnd = Format(ModH1003KT_Main.gintSTART_Date, "0000/00/00")
                     End If
                     .Text = "年月日の選択"
 
@@ -179,7 +179,7 @@ Partial Public Class mFrmH1003KT
                     If IsDate(Format(Val(Replace(txt集計期間T.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt集計期間T.Text, "/", "")), "0000/00/00")
                     Else
-                        .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
+                        .mclMCalender1.SelectionEnd = Format(ModH1003KT_Main.gintSTART_Date, "0000/00/00")
                     End If
                     .Text = "年月日の選択"
 
@@ -190,7 +190,7 @@ Partial Public Class mFrmH1003KT
                     If IsDate(Format(Val(Replace(txt最終来店日F.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt最終来店日F.Text, "/", "")), "0000/00/00")
                     Else
-                        .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
+                        .mclMCalender1.SelectionEnd = Format(ModH1003KT_Main.gintSTART_Date, "0000/00/00")
                     End If
                     .Text = "年月日の選択"
 
@@ -201,7 +201,7 @@ Partial Public Class mFrmH1003KT
                     If IsDate(Format(Val(Replace(txt最終来店日T.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt最終来店日T.Text, "/", "")), "0000/00/00")
                     Else
-                        .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
+                        .mclMCalender1.SelectionEnd = Format(ModH1003KT_Main.gintSTART_Date, "0000/00/00")
                     End If
                     .Text = "年月日の選択"
 
@@ -212,7 +212,7 @@ Partial Public Class mFrmH1003KT
                     If IsDate(Format(Val(Replace(txt売上日付F.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt売上日付F.Text, "/", "")), "0000/00/00")
                     Else
-                        .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
+                        .mclMCalender1.SelectionEnd = Format(ModH1003KT_Main.gintSTART_Date, "0000/00/00")
                     End If
                     .Text = "年月日の選択"
 
@@ -223,7 +223,7 @@ Partial Public Class mFrmH1003KT
                     If IsDate(Format(Val(Replace(txt売上日付T.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt売上日付T.Text, "/", "")), "0000/00/00")
                     Else
-                        .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
+                        .mclMCalender1.SelectionEnd = Format(ModH1003KT_Main.gintSTART_Date, "0000/00/00")
                     End If
                     .Text = "年月日の選択"
 
@@ -234,7 +234,7 @@ Partial Public Class mFrmH1003KT
                     If IsDate(Format(Val(Replace(txt有効日付F.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt有効日付F.Text, "/", "")), "0000/00/00")
                     Else
-                        .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
+                        .mclMCalender1.SelectionEnd = Format(ModH1003KT_Main.gintSTART_Date, "0000/00/00")
                     End If
                     .Text = "年月日の選択"
 
@@ -245,7 +245,7 @@ Partial Public Class mFrmH1003KT
                     If IsDate(Format(Val(Replace(txt有効日付T.Text, "/", "")), "0000/00/00")) Then
                         .mclMCalender1.SelectionEnd = Format(CInt(Replace(txt有効日付T.Text, "/", "")), "0000/00/00")
                     Else
-                        .mclMCalender1.SelectionEnd = Format(Int(ModH1003KT_Main.gintSTART_Date), "0000/00/00")
+                        .mclMCalender1.SelectionEnd = Format(ModH1003KT_Main.gintSTART_Date, "0000/00/00")
                     End If
                     .Text = "年月日の選択"
             End Select
@@ -432,16 +432,16 @@ DEF_TEXT_HEDBUTTOM:
     Public Function fncRank_Nm_Get(ByVal intCd As Integer) As String
 
         Dim data(0) As Object
-        Dim rowaaa As DataRow
+        Dim rowRank As DataRow
         fncRank_Nm_Get = Nothing
 
         If ModH1003KT_Main.gudt項目Data(5).mintFlag = 1 Then
             data(0) = intCd
-            rowaaa = ModH1003KT_Main.gdtbRank.Rows.Find(data)
-            If rowaaa Is Nothing Then
+            rowRank = ModH1003KT_Main.gdtbRank.Rows.Find(data)
+            If rowRank Is Nothing Then
                 Exit Function
             Else
-                fncRank_Nm_Get = rowaaa.Item("NM").ToString()
+                fncRank_Nm_Get = rowRank.Item("NM").ToString()
             End If
         End If
 

@@ -570,7 +570,6 @@ Partial Public Class mFrmH1003KT
     '
     '----------------------------------------------------------------------------
     Private Sub subGetTenpoNM()
-        Dim wkAre As String = Nothing
         Dim objKEY(0) As DataColumn
 
         ' The table is built and loaded once, and later calls reuse it. It must be set to Nothing
@@ -599,7 +598,6 @@ Partial Public Class mFrmH1003KT
     '
     '----------------------------------------------------------------------------
     Private Sub subGetmakerNM()
-        Dim wkAre As String = Nothing
         Dim objKEY(0) As DataColumn
 
         If gdtbMaker Is Nothing Then
@@ -626,7 +624,6 @@ Partial Public Class mFrmH1003KT
     '
     '----------------------------------------------------------------------------
     Private Sub subGetBumonNM()
-        Dim wkAre As String = Nothing
         Dim objKEY(0) As DataColumn
 
         If gdtbBumon Is Nothing Then
@@ -653,7 +650,6 @@ Partial Public Class mFrmH1003KT
     '
     '----------------------------------------------------------------------------
     Private Sub subGetTantoNM()
-        Dim wkAre As String = Nothing
         Dim objKEY(0) As DataColumn
 
         If gdtbTanto Is Nothing Then
@@ -680,7 +676,6 @@ Partial Public Class mFrmH1003KT
     '
     '----------------------------------------------------------------------------
     Private Sub subGetZipNM()
-        Dim wkAre As String = Nothing
         Dim objKEY(0) As DataColumn
 
         If gdtbZipMF Is Nothing Then
@@ -723,23 +718,22 @@ Partial Public Class mFrmH1003KT
     '   担当者の名称を取得する
     '
     '----------------------------------------------------------------------------
-    Private Sub subGetSname(ByVal inMain As Integer, ByRef DataTable As DataTable)
-        Dim wkAre As String = Nothing
+    Private Sub subGetSname(ByVal inMain As Integer, ByRef dtbSname As DataTable)
         Dim objKEY(0) As DataColumn
 
-        If DataTable Is Nothing Then
+        If dtbSname Is Nothing Then
             'データテーブルの設定
-            DataTable = New DataTable
+            dtbSname = New DataTable
             ' CD is typed Long here, as in subGetTantoNM.
-            objKEY(0) = DataTable.Columns.Add("CD", GetType(Long))
-            DataTable.PrimaryKey = objKEY
-            DataTable.Columns.Add("NM", GetType(String))
+            objKEY(0) = dtbSname.Columns.Add("CD", GetType(Long))
+            dtbSname.PrimaryKey = objKEY
+            dtbSname.Columns.Add("NM", GetType(String))
 
             '名称取得
             With gobjSName
                 .mintKaisya = gintIni会社
                 .mintMain = inMain
-                .fncSNAME_DataTable_Get_NM(DataTable)
+                .fncSNAME_DataTable_Get_NM(dtbSname)
             End With
 
         End If

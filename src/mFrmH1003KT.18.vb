@@ -363,7 +363,7 @@ Partial Public Class mFrmH1003KT
     ''' wrong password all leave the error set.
     ''' </summary>
     Private Sub subTANTO_Get(ByVal blnCheck As Boolean)
-        Dim intCODE As Long
+        Dim lngCODE As Long
         Dim blnRtn As Boolean
         '------------
         gblnERR_On = True
@@ -371,17 +371,17 @@ Partial Public Class mFrmH1003KT
             '終了ボタン押下時の前項目へのCancel時はチェックを行いません。
         Else
             ' The staff code is read from header name slot 8.
-            intCODE = CType(CntHP.mcntHP_NAME(8), Long) '担当者CD
+            lngCODE = CType(CntHP.mcntHP_NAME(8), Long) '担当者CD
             gobjTanto.mintKAISYA = gintIni会社
-            gobjTanto.mlngCD = CInt(intCODE)
+            gobjTanto.mlngCD = CInt(lngCODE)
             blnRtn = gobjTanto.fncTANTO_Check
             If blnRtn = True Then
                 If blnCheck = False Then    'パスワード確認なしの場合
-                    Call subTANTO_OK(intCODE)
+                    Call subTANTO_OK(lngCODE)
                 Else                        'パスワード確認が必要な場合
                     ' A stored password value of 0 means no password is asked for.
                     If gobjTanto.mintPassWord = 0 Then  'ＤＢレベル＝０なら該当者はパスワード確認済み
-                        Call subTANTO_OK(intCODE)
+                        Call subTANTO_OK(lngCODE)
                     Else
                         'フォームの表示
                         gobjPassWord.ShowDialog()
@@ -391,7 +391,7 @@ Partial Public Class mFrmH1003KT
                         If gobjTanto.mintPassWord = gobjPassWord.mintPassWord Then
                             ' The operator is accepted only when the entered password value
                             ' exactly matches the stored value.
-                            Call subTANTO_OK(intCODE)
+                            Call subTANTO_OK(lngCODE)
                         Else
                             ' On a mismatch, message 32 is shown and HOME key handling runs.
                             gobjCommDB.FncGET_MSG(32, 0)

@@ -137,9 +137,9 @@ Partial Public Class mFrmH1003KT
 
                 ' CInt throws on text that is not a number, so this step relies on the box holding
                 ' only digits.
-                Dim lngFreeCD As Integer = CInt(.Text)
+                Dim intFreeCD As Integer = CInt(.Text)
 
-                lbl自由区分1F.Text = fncFree1_Nm_Get(lngFreeCD)
+                lbl自由区分1F.Text = fncFree1_Nm_Get(intFreeCD)
 
                 '```２項目間でコピーフラグが１の場合は‘２項目間でコピーする為の処理
                 If gblnFromTo = True Then
@@ -168,7 +168,7 @@ Partial Public Class mFrmH1003KT
 
 	Private Sub txt自由区分1T_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt自由区分1T.LostFocus
 
-		Dim lngFreeCD_2 As Integer
+		Dim intFreeCD As Integer
 
         gblnERR_On = False
         ' Records the form's active control at the moment the To field is left.
@@ -206,9 +206,9 @@ Partial Public Class mFrmH1003KT
 	            Else
 
 	                ' This is reached only when From is not greater than To.
-	                lngFreeCD_2 = CInt(txt自由区分1T.Text)
+	                intFreeCD = CInt(txt自由区分1T.Text)
 
-	                lbl自由区分1T.Text = fncFree1_Nm_Get(lngFreeCD_2)
+	                lbl自由区分1T.Text = fncFree1_Nm_Get(intFreeCD)
 
 	                ' Clearing the message and redrawing removes an earlier range error once the
 	                ' pair is in order.
@@ -380,9 +380,9 @@ Partial Public Class mFrmH1003KT
                     gblnERR_On = True
                 End If
 
-                Dim lngFreeCD As Integer = CInt(.Text)
+                Dim intFreeCD As Integer = CInt(.Text)
 
-                lbl自由区分2F.Text = fncFree2_Nm_Get(lngFreeCD)
+                lbl自由区分2F.Text = fncFree2_Nm_Get(intFreeCD)
 
                 '```２項目間でコピーフラグが１の場合は‘２項目間でコピーする為の処理
                 If gblnFromTo = True Then
@@ -407,7 +407,7 @@ Partial Public Class mFrmH1003KT
 
 	Private Sub txt自由区分2T_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt自由区分2T.LostFocus
 
-		Dim lngFreeCD_2 As Integer
+		Dim intFreeCD As Integer
 
         gblnERR_On = False
         gconCONTROL = ActiveControl()
@@ -440,9 +440,9 @@ Partial Public Class mFrmH1003KT
 					End With
 	            Else
 
-	                lngFreeCD_2 = CInt(txt自由区分2T.Text)
+	                intFreeCD = CInt(txt自由区分2T.Text)
 
-	                lbl自由区分2T.Text = fncFree2_Nm_Get(lngFreeCD_2)
+	                lbl自由区分2T.Text = fncFree2_Nm_Get(intFreeCD)
 
 	                CntFP.mcntFPstrMsg = ""
 	                CntFP.cntsubFP_Disp(5)
@@ -604,9 +604,9 @@ Partial Public Class mFrmH1003KT
                     gblnERR_On = True
                 End If
 
-                Dim lngFreeCD As Integer = CInt(.Text)
+                Dim intFreeCD As Integer = CInt(.Text)
 
-                lbl自由区分3F.Text = fncFree3_Nm_Get(lngFreeCD)
+                lbl自由区分3F.Text = fncFree3_Nm_Get(intFreeCD)
 
                 '```２項目間でコピーフラグが１の場合は‘２項目間でコピーする為の処理
                 If gblnFromTo = True Then
@@ -631,7 +631,7 @@ Partial Public Class mFrmH1003KT
 
 	Private Sub txt自由区分3T_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt自由区分3T.LostFocus
 
-		Dim lngFreeCD_2 As Integer
+		Dim intFreeCD As Integer
 
         gblnERR_On = False
         gconCONTROL = ActiveControl()
@@ -664,9 +664,9 @@ Partial Public Class mFrmH1003KT
 					End With
 	            Else
 
-	                lngFreeCD_2 = CInt(txt自由区分3T.Text)
+	                intFreeCD = CInt(txt自由区分3T.Text)
 
-	                lbl自由区分3T.Text = fncFree3_Nm_Get(lngFreeCD_2)
+	                lbl自由区分3T.Text = fncFree3_Nm_Get(intFreeCD)
 
 	                CntFP.mcntFPstrMsg = ""
 	                CntFP.cntsubFP_Disp(5)
@@ -829,9 +829,9 @@ Partial Public Class mFrmH1003KT
                     gblnERR_On = True
                 End If
 
-                Dim lngFreeCD As Integer = CInt(.Text)
+                Dim intFreeCD As Integer = CInt(.Text)
 
-                lbl自由区分4F.Text = fncFree4_Nm_Get(lngFreeCD)
+                lbl自由区分4F.Text = fncFree4_Nm_Get(intFreeCD)
 
                 '```２項目間でコピーフラグが１の場合は‘２項目間でコピーする為の処理
                 If gblnFromTo = True Then
@@ -855,7 +855,7 @@ Partial Public Class mFrmH1003KT
 
 	Private Sub txt自由区分4T_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txt自由区分4T.LostFocus
 
-		Dim lngFreeCD_2 As Integer
+		Dim intFreeCD As Integer
 
         gblnERR_On = False
         gconCONTROL = ActiveControl()
@@ -888,9 +888,9 @@ Partial Public Class mFrmH1003KT
 					End With
 	            Else
 
-	                lngFreeCD_2 = CInt(txt自由区分4T.Text)
+	                intFreeCD = CInt(txt自由区分4T.Text)
 
-	                lbl自由区分4T.Text = fncFree4_Nm_Get(lngFreeCD_2)
+	                lbl自由区分4T.Text = fncFree4_Nm_Get(intFreeCD)
 
 	                CntFP.mcntFPstrMsg = ""
 	                CntFP.cntsubFP_Disp(5)

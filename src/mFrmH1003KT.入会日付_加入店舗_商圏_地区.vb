@@ -1072,7 +1072,7 @@ Partial Public Class mFrmH1003KT
 
             ' The name label is refreshed on every exit that passes the check, including when the
             ' default was just filled in.
-            Dim intCODE As Integer = CInt((txt地区F.Text))
+            Dim intCODE As Integer = CInt(txt地区F.Text)
             lbl地区F.Text = fncChiku_Nm_Get(intCODE)
 
             '範囲（FromTo）の場合
@@ -1142,7 +1142,7 @@ Partial Public Class mFrmH1003KT
             Else
                 ' The To name label is refreshed only when the range is in order. On an error it
                 ' keeps the previous name.
-                Dim intCODE As Integer = CInt((txt地区T.Text))
+                Dim intCODE As Integer = CInt(txt地区T.Text)
                 lbl地区T.Text = fncChiku_Nm_Get(intCODE)
 
                 CntFP.mcntFPstrMsg = ""
